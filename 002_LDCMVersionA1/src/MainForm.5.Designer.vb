@@ -1,0 +1,57 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutHelpStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GeneralTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents ConfigTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents OperationTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents GeneralTecStateButton As System.Windows.Forms.Button
+    Friend WithEvents StatusTecOperationsGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LimitTecOperationsGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LimitTecModeLabel As System.Windows.Forms.Label
+    Friend WithEvents LimitTecVoltageLabel As System.Windows.Forms.Label
+    Friend WithEvents SetpointTecOperationsGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents SetpointTecModeLabel As System.Windows.Forms.Label
+    Friend WithEvents MeasuredTecOperationsGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents GeneralLaserStateButton As System.Windows.Forms.Button
+    Friend WithEvents LimitLaserOperationsGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LaserLimitModeLabel As System.Windows.Forms.Label
+    Friend WithEvents LimitLaserVoltageLabel As System.Windows.Forms.Label
+    Friend WithEvents SetpointLaserOperationsGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LaserSetpointModeLabel As System.Windows.Forms.Label
+    Friend WithEvents MeasuredLaserOperationsGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents MeasuredLaserITextBox As System.Windows.Forms.TextBox
+    Friend WithEvents LaserMeasuredModeLabel As System.Windows.Forms.Label
+    Friend WithEvents MeasuredLaserVoltageLabel As System.Windows.Forms.Label
+    Friend WithEvents MeasuredLaserPTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents StatusLaserOperationsGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LdcmTabControl As System.Windows.Forms.TabControl
+    Friend WithEvents LaserISetpointGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LaserISetpointLabel As System.Windows.Forms.Label
+    Friend WithEvents LaserISetpointTextBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LaserPSetpointGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LaserPSetpointLabel As System.Windows.Forms.Label
+    Friend WithEvents LaserPSetpointTextBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LaserPLimitLabel As System.Windows.Forms.Label
+    Friend WithEvents LaserPLimitTextBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LaserILimitGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LaserILimitLabel As System.Windows.Forms.Label
+    Friend WithEvents LaserILimitTextBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LaserVLimitLabel As System.Windows.Forms.Label
+    Friend WithEvents LaserVLimitTextBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents LaserModeSetGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents SetLaserModeCCRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents SetLaserModeCPRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents LaserOperationalStatesGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LaserOutOffLimitGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LaserOffPLimitCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents LaserOffILimitCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents LaserOffVLimitCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TecOnBeforeLaserCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents LaserAutoOnCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents LaserModSetpointGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LaserModSetDACLabel As System.Windows.Forms.Label
+End Class

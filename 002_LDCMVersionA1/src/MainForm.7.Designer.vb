@@ -1,0 +1,57 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents LimitCaseTecTTextBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents SetpointCaseTecTTextBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents MeasuredCaseTecOperationsGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents MeasuredCaseTecVTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MeasuredCaseTecTTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents OutputStateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllOutputsOffToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LaserOutputOffToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InternalLaserTECOutputOffToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CaseTECOutputOffToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllOutputsOnToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents Cathode12RadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents Cathode3RadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents MDResponsivityMaskedTextBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents AttachedInstrumentsListBox As System.Windows.Forms.ListBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PortRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents ChangeInstrumentProgressBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents DisconnectButton As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents OutputStateToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeLaserOutputToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeInternalTECOutputToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeCaseTECOutputToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllOutputsONToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllOutputsOFFToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutLDCM4371ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UsersManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LDCMMenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents OutputStateToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToggleLaserOutputToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToggleInternalTECStateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToggleCaseTECStateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllOutputsONToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AllOutputsOFFToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutLDCM4371ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UsersManualToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+End Class
