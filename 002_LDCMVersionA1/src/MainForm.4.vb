@@ -63,11 +63,11 @@ Partial Public Class MainForm
         If mySerialPort.IsOpen Then
             instrumentAttached = True
             ' Image.FromFile throws if the image file is missing from directory.
-            DisconnectButton.Image = Image.FromFile(directory + "\SmallButtonOn.jpg")
+            DisconnectButton.Image = Image.FromFile(directory + "/SmallButtonOn.jpg")
             measureTimer.Enabled = True 'start the timed measurement timer
         Else
             instrumentAttached = False
-            DisconnectButton.Image = Image.FromFile(directory + "\SmallButtonOff.jpg")
+            DisconnectButton.Image = Image.FromFile(directory + "/SmallButtonOff.jpg")
 
             ' With no instrument, only the message timer runs and periodic measurements stay off.
             msgTimer.Enabled = True

@@ -289,8 +289,10 @@ Partial Public Class MainForm
                 mySerialPort.Close()
             End If
         Else
-            ' The newest found instrument becomes the selected one.
+            ' The newest found instrument becomes the selected one, and the shared port is opened on
+            ' its port again, since the scan leaves it on the last port that opened.
             selectedInstrument = instrumentCount - 1
+            chkPortAvailable(portIdentifier(selectedInstrument).portName)
 
             ' Display attached instruments list
             AttachedInstrumentsListBox.Enabled = True
@@ -308,6 +310,8 @@ Partial Public Class MainForm
                     PortRadioButton.Checked = True
                     PortRadioButton.Select()
             End Select
+            ' Selecting a disabled radio button raises no Click, so the list is filled here.
+            populateInstrumentsAvailable()
 
             ChangeInstrumentProgressBar.Value = 100
         End If
@@ -494,25 +498,25 @@ Partial Public Class MainForm
             If readFlag(48, laserOn) = True Then Exit Sub
             If laserOn = True Then
                 ' LoadAsync loads the picture without blocking the UI thread.
-                LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg") ' Load LED green picture if laser is on
+                LaserButtonLedPictureBox.Load(directory & "/ButtonLEDGreen.jpg") ' Load LED green picture if laser is on
             Else
-                LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg") ' Load LED off picture if laser is off
+                LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg") ' Load LED off picture if laser is off
             End If
 
             ' Read TEC on flag 
             If readFlag(107, tecOn) = True Then Exit Sub
             If tecOn = True Then
-                TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg") ' Load LED green picture if tec is on
+                TECButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg") ' Load LED green picture if tec is on
             Else
-                TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg") ' Load LED off picture if tec is off 
+                TECButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg") ' Load LED off picture if tec is off 
             End If
 
             ' Read case TEC on flag
             If readFlag(205, caseTecOn) = True Then Exit Sub
             If caseTecOn = True Then
-                CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg") ' Load LED green picture if case tec is on
+                CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg") ' Load LED green picture if case tec is on
             Else
-                CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg") ' Load LED off picture if case tec is off
+                CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg") ' Load LED off picture if case tec is off
             End If
         Else
             ' Set all outputs flags to false
@@ -521,9 +525,9 @@ Partial Public Class MainForm
             caseTecOn = False
 
             'Update LED pictures
-            LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
-            TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
-            CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+            LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
+            TECButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
+            CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
         End If
 
         ' Enable output state change in instrument menu

@@ -29,10 +29,10 @@ Partial Public Class MainForm
                 ' ledGreenState is shared with the flashButtons(1) branch. Both flashes toggle the
                 ' same Static phase on the same picture box.
                 If ledGreenState Then
-                    LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                    LaserButtonLedPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
                     ledGreenState = False
                 Else
-                    LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                    LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                     ledGreenState = True
                 End If
 
@@ -49,10 +49,10 @@ Partial Public Class MainForm
                 
                 ' flash laser button LED
                 If ledGreenState Then
-                    LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDRed.jpg")
+                    LaserButtonLedPictureBox.Load(directory & "/ButtonLEDRed.jpg")
                     ledGreenState = False
                 Else
-                    LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                    LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                     ledGreenState = True
                 End If
                 stop_timer = False
@@ -62,10 +62,10 @@ Partial Public Class MainForm
                 
                 ' flash the tec button LED
                 If ledRedState1 Then
-                    TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDRed.jpg")
+                    TECButtonLEDPictureBox.Load(directory & "/ButtonLEDRed.jpg")
                     ledRedState1 = False
                 Else
-                    TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                    TECButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                     ledRedState1 = True
                 End If
                 stop_timer = False
@@ -75,10 +75,10 @@ Partial Public Class MainForm
                 
                 ' flash the case tec button LED
                 If ledRedState2 Then
-                    CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDRed.jpg")
+                    CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDRed.jpg")
                     ledRedState2 = False
                 Else
-                    CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                    CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                     ledRedState2 = True
                 End If
                 stop_timer = False
@@ -566,18 +566,18 @@ Partial Public Class MainForm
             caseTecTlimitState = False
             caseTecCntrlErrorState = False
 
-            LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
-            TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
-            CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+            LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
+            TECButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
+            CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
 
             GeneralLaserStateButton.Enabled = False
             GeneralTecStateButton.Enabled = False
             GeneralCaseTecStateButton.Enabled = False
 
             ' reset heat/cool leds
-            TECHCPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+            TECHCPictureBox.Load(directory & "/StatusLEDOff.png")
             TECLabel.Text = "Heat / Cool"
-            CaseHCPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+            CaseHCPictureBox.Load(directory & "/StatusLEDOff.png")
             CaseLabel.Text = "Heat / Cool"
 
 
@@ -605,63 +605,63 @@ Partial Public Class MainForm
         ' is forced off.
         If instrumentAttached Then
             If laserIlimitState Then
-                LDILimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                LDILimitPictureBox.Load(directory & "/StatusLEDRed.png")
             Else
-                LDILimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                LDILimitPictureBox.Load(directory & "/StatusLEDOff.png")
             End If
             If laserVlimitState Then
-                LDVLimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                LDVLimitPictureBox.Load(directory & "/StatusLEDRed.png")
             Else
-                LDVLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                LDVLimitPictureBox.Load(directory & "/StatusLEDOff.png")
             End If
             If laserPlimitState Then
-                LDPLimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                LDPLimitPictureBox.Load(directory & "/StatusLEDRed.png")
             Else
-                LDPLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                LDPLimitPictureBox.Load(directory & "/StatusLEDOff.png")
             End If
             If laserModulationOn Then
-                ModulationPictureBox.LoadAsync(directory & "\StatusLEDGreen.png")
+                ModulationPictureBox.Load(directory & "/StatusLEDGreen.png")
             Else
-                ModulationPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                ModulationPictureBox.Load(directory & "/StatusLEDOff.png")
             End If
             If tecTlimitState Then
-                TECTLimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                TECTLimitPictureBox.Load(directory & "/StatusLEDRed.png")
             Else
-                TECTLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                TECTLimitPictureBox.Load(directory & "/StatusLEDOff.png")
             End If
             If tecVlimitState Then
-                TECVLimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                TECVLimitPictureBox.Load(directory & "/StatusLEDRed.png")
             Else
-                TECVLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                TECVLimitPictureBox.Load(directory & "/StatusLEDOff.png")
             End If
             If tecCntrlErrorState Then
-                TECCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                TECCntrlErrorPictureBox.Load(directory & "/StatusLEDRed.png")
             Else
-                TECCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                TECCntrlErrorPictureBox.Load(directory & "/StatusLEDOff.png")
             End If
             If caseTecTlimitState Then
-                CaseTLimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                CaseTLimitPictureBox.Load(directory & "/StatusLEDRed.png")
             Else
-                CaseTLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                CaseTLimitPictureBox.Load(directory & "/StatusLEDOff.png")
             End If
             If caseTecCntrlErrorState Then
-                CaseCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                CaseCntrlErrorPictureBox.Load(directory & "/StatusLEDRed.png")
             Else
-                CaseCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                CaseCntrlErrorPictureBox.Load(directory & "/StatusLEDOff.png")
             End If
 
         Else
 
-            LDILimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
-            LDVLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
-            LDPLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
-            ModulationPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+            LDILimitPictureBox.Load(directory & "/StatusLEDOff.png")
+            LDVLimitPictureBox.Load(directory & "/StatusLEDOff.png")
+            LDPLimitPictureBox.Load(directory & "/StatusLEDOff.png")
+            ModulationPictureBox.Load(directory & "/StatusLEDOff.png")
 
-            TECTLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
-            TECVLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
-            TECCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
-            CaseTLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
-            CaseCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+            TECTLimitPictureBox.Load(directory & "/StatusLEDOff.png")
+            TECVLimitPictureBox.Load(directory & "/StatusLEDOff.png")
+            TECCntrlErrorPictureBox.Load(directory & "/StatusLEDOff.png")
+            CaseTLimitPictureBox.Load(directory & "/StatusLEDOff.png")
+            CaseCntrlErrorPictureBox.Load(directory & "/StatusLEDOff.png")
 
         End If
 
@@ -847,18 +847,18 @@ Partial Public Class MainForm
         LaserOffVLimitCheckBox.Checked = laserVlimitOff
 
         If laserModulationOn Then
-            ModulationStateButton.Image = Image.FromFile(directory & "\SmallButtonOn.jpg")
+            ModulationStateButton.Image = Image.FromFile(directory & "/SmallButtonOn.jpg")
         Else
-            ModulationStateButton.Image = Image.FromFile(directory & "\SmallButtonOff.jpg")
+            ModulationStateButton.Image = Image.FromFile(directory & "/SmallButtonOff.jpg")
         End If
 
         LaserAutoOnCheckBox.Checked = laserAutoOn
         TecOnBeforeLaserCheckBox.Checked = tecOnBeforeLaser
 
         If monitorPDBiasOn Then
-            MonitorPDBiasVButton.Image = Image.FromFile(directory & "\SmallButtonOn.jpg")
+            MonitorPDBiasVButton.Image = Image.FromFile(directory & "/SmallButtonOn.jpg")
         Else
-            MonitorPDBiasVButton.Image = Image.FromFile(directory & "\SmallButtonOff.jpg")
+            MonitorPDBiasVButton.Image = Image.FromFile(directory & "/SmallButtonOff.jpg")
         End If
 
         ' With no instrument, neither mode nor cathode option is checked, so the placeholder

@@ -163,9 +163,9 @@ Partial Public Class MainForm
                     If l_temp <> laserModulationOn Then
                         laserModulationOn = l_temp
                         If laserModulationOn Then
-                            ModulationStateButton.Image = Image.FromFile(directory & "\SmallButtonOn.jpg")
+                            ModulationStateButton.Image = Image.FromFile(directory & "/SmallButtonOn.jpg")
                         Else
-                            ModulationStateButton.Image = Image.FromFile(directory & "\SmallButtonOff.jpg")
+                            ModulationStateButton.Image = Image.FromFile(directory & "/SmallButtonOff.jpg")
                         End If
                         sendFlag(49, laserModulationOn)
                     End If
@@ -188,9 +188,9 @@ Partial Public Class MainForm
                     If l_temp <> monitorPDBiasOn Then
                         monitorPDBiasOn = l_temp
                         If monitorPDBiasOn Then
-                            MonitorPDBiasVButton.Image = Image.FromFile(directory & "\SmallButtonOn.jpg")
+                            MonitorPDBiasVButton.Image = Image.FromFile(directory & "/SmallButtonOn.jpg")
                         Else
-                            MonitorPDBiasVButton.Image = Image.FromFile(directory & "\SmallButtonOff.jpg")
+                            MonitorPDBiasVButton.Image = Image.FromFile(directory & "/SmallButtonOff.jpg")
                         End If
                         sendFlag(51, monitorPDBiasOn)
                     End If
@@ -472,7 +472,7 @@ Partial Public Class MainForm
     Private Sub UsersManualToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UsersManualToolStripMenuItem1.Click
         Dim readManual As String
 
-        readManual = directory & "\User'sManual.pdf"
+        readManual = directory & "/User'sManual.pdf"
 
         If File.Exists(readManual) Then
             Try
@@ -667,9 +667,9 @@ Partial Public Class MainForm
             MeasuredLaserVTextBox.Text = displayDouble(measuredLaserV, "N2")
             If tmpLaserOn <> laserOn Then
                 If laserOn Then
-                    LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                    LaserButtonLedPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
                 Else
-                    LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                    LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                 End If
             End If
 
@@ -678,33 +678,33 @@ Partial Public Class MainForm
             ' no limit state is set, so a clear limit checked after an active one cannot cancel
             ' its flash.
             If laserIlimitState Then
-                LDILimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                LDILimitPictureBox.Load(directory & "/StatusLEDRed.png")
                 flashLaserError(True)
             Else
-                LDILimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                LDILimitPictureBox.Load(directory & "/StatusLEDOff.png")
                 flashLaserError(False)
             End If
 
             If laserVlimitState Then
-                LDVLimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                LDVLimitPictureBox.Load(directory & "/StatusLEDRed.png")
                 flashLaserError(True)
             Else
-                LDVLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                LDVLimitPictureBox.Load(directory & "/StatusLEDOff.png")
                 flashLaserError(False)
             End If
 
             If laserPlimitState Then
-                LDPLimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                LDPLimitPictureBox.Load(directory & "/StatusLEDRed.png")
                 flashLaserError(True)
             Else
-                LDPLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                LDPLimitPictureBox.Load(directory & "/StatusLEDOff.png")
                 flashLaserError(False)
             End If
 
             If laserModulationOn Then
-                ModulationPictureBox.LoadAsync(directory & "\StatusLEDGreen.png")
+                ModulationPictureBox.Load(directory & "/StatusLEDGreen.png")
             Else
-                ModulationPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                ModulationPictureBox.Load(directory & "/StatusLEDOff.png")
             End If
 
         End If
@@ -738,16 +738,16 @@ Partial Public Class MainForm
     Private Sub flashLaserError(ByVal errorActive As Boolean)
         If Not flashLimitCondition Then
             If laserOn Then
-                LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                LaserButtonLedPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
             Else
-                LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
             End If
             Exit Sub
         End If
 
         If errorActive Then
             If Not flashButtons(1) Then
-                LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDRed.jpg")
+                LaserButtonLedPictureBox.Load(directory & "/ButtonLEDRed.jpg")
                 flashButtons(1) = True
                 flashButtonTimer.Enabled = True
             End If
@@ -756,7 +756,7 @@ Partial Public Class MainForm
                 If laserIlimitState Or laserPlimitState Or laserVlimitState Then
                     Exit Sub
                 End If
-                LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                LaserButtonLedPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
                 flashButtons(1) = False
             End If
         End If
@@ -820,28 +820,28 @@ Partial Public Class MainForm
 
             If instrumentAttached Then
                 If tecTlimitState Then
-                    TECTLimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                    TECTLimitPictureBox.Load(directory & "/StatusLEDRed.png")
                     flashTecError(True)
                 Else
-                    TECTLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                    TECTLimitPictureBox.Load(directory & "/StatusLEDOff.png")
                     flashTecError(False)
                 End If
                 If tecVlimitState Then
-                    TECVLimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                    TECVLimitPictureBox.Load(directory & "/StatusLEDRed.png")
                     flashTecError(True)
                 Else
-                    TECVLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                    TECVLimitPictureBox.Load(directory & "/StatusLEDOff.png")
                     flashTecError(False)
                 End If
                 If tecCntrlErrorState Then
-                    TECCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                    TECCntrlErrorPictureBox.Load(directory & "/StatusLEDRed.png")
                     flashTecError(True)
                 Else
-                    TECCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                    TECCntrlErrorPictureBox.Load(directory & "/StatusLEDOff.png")
                     flashTecError(False)
                 End If
                 If tecOn Then
-                    TECHCPictureBox.LoadAsync(directory & "\StatusLEDGreen.png")
+                    TECHCPictureBox.Load(directory & "/StatusLEDGreen.png")
                     If tecHeating Then
                         TECLabel.Text = "Heat"
                     Else
@@ -850,23 +850,23 @@ Partial Public Class MainForm
                     ' The button LED is set green only when flashButtons(2) is clear, so a running
                     ' flash is not overwritten.
                     If Not flashButtons(2) Then
-                        TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                        TECButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
                     End If
                 Else
-                    TECHCPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                    TECHCPictureBox.Load(directory & "/StatusLEDOff.png")
                     TECLabel.Text = "Heat / Cool"
-                    TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                    TECButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                 End If
             Else
                 ' Without an attached instrument, all TEC indicators are cleared and
                 ' GeneralTecStateButton is disabled.
-                TECHCPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                TECHCPictureBox.Load(directory & "/StatusLEDOff.png")
                 TECLabel.Text = "Heat / Cool"
-                TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                TECButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                 GeneralTecStateButton.Enabled = False
-                TECTLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
-                TECVLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
-                TECCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                TECTLimitPictureBox.Load(directory & "/StatusLEDOff.png")
+                TECVLimitPictureBox.Load(directory & "/StatusLEDOff.png")
+                TECCntrlErrorPictureBox.Load(directory & "/StatusLEDOff.png")
             End If
         End If
         Return True

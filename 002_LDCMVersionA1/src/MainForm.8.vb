@@ -45,9 +45,9 @@ Partial Public Class MainForm
         If Not flashLimitCondition Then
             ' if instrument is NOT in flash limit condition mode...
             If tecOn Then
-                TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                TECButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
             Else
-                TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                TECButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
             End If
             ' and no other action required
         Else
@@ -55,7 +55,7 @@ Partial Public Class MainForm
             ' simply follows tecOn and no flash state changes.
             If errorActive Then
                 If Not flashButtons(2) Then
-                    TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDRed.jpg")
+                    TECButtonLEDPictureBox.Load(directory & "/ButtonLEDRed.jpg")
                     flashButtons(2) = True
                     flashButtonTimer.Enabled = True
                 End If
@@ -63,7 +63,7 @@ Partial Public Class MainForm
                 ' Flashing stops only when every TEC error state has cleared. A False call made
                 ' while another limit is still active leaves the LED flashing.
                 If flashButtons(2) And (Not tecCntrlErrorState) And (Not tecTlimitState) And (Not tecVlimitState) Then
-                    TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                    TECButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
                     flashButtons(2) = False
                 End If
             End If
@@ -129,10 +129,10 @@ Partial Public Class MainForm
             If instrumentAttached Then
                 If caseTecTlimitState Then
                     flashCaseError(True)
-                    CaseTLimitPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                    CaseTLimitPictureBox.Load(directory & "/StatusLEDRed.png")
                 Else
                     flashCaseError(False)
-                    CaseTLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                    CaseTLimitPictureBox.Load(directory & "/StatusLEDOff.png")
                 End If
 
                 ' flashCaseError is called twice per update, once for each error state. Because it
@@ -140,16 +140,16 @@ Partial Public Class MainForm
                 ' flash raised by the other.
                 If caseTecCntrlErrorState Then
                     flashCaseError(True)
-                    CaseCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDRed.png")
+                    CaseCntrlErrorPictureBox.Load(directory & "/StatusLEDRed.png")
                 Else
                     flashCaseError(False)
-                    CaseCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                    CaseCntrlErrorPictureBox.Load(directory & "/StatusLEDOff.png")
                 End If
 
                 ' caseTecHeating is only meaningful while the case TEC is on, matching
                 ' readCaseMeasurements, which only reads it then.
                 If caseTecOn Then
-                    CaseHCPictureBox.LoadAsync(directory & "\StatusLEDGreen.png")
+                    CaseHCPictureBox.Load(directory & "/StatusLEDGreen.png")
                     If caseTecHeating Then
                         CaseLabel.Text = "Heat"
                     Else
@@ -159,18 +159,18 @@ Partial Public Class MainForm
                     ' red indication is not overwritten.
                     If Not flashButtons(3) Then
                         ' if case TEC button is not flashing currently...
-                        CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                        CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
                     End If
                 Else
-                    CaseHCPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                    CaseHCPictureBox.Load(directory & "/StatusLEDOff.png")
                     CaseLabel.Text = "Heat / Cool"
-                    CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                    CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                 End If
             Else ' instrument not attached
-                CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
-                CaseTLimitPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
-                CaseCntrlErrorPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
-                CaseHCPictureBox.LoadAsync(directory & "\StatusLEDOff.png")
+                CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
+                CaseTLimitPictureBox.Load(directory & "/StatusLEDOff.png")
+                CaseCntrlErrorPictureBox.Load(directory & "/StatusLEDOff.png")
+                CaseHCPictureBox.Load(directory & "/StatusLEDOff.png")
                 CaseLabel.Text = "Heat / Cool"
             End If
         End If
@@ -185,15 +185,15 @@ Partial Public Class MainForm
         If Not flashLimitCondition Then
             ' if instrument is NOT in flash limit condition mode...
             If caseTecOn Then
-                CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
             Else
-                CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
             End If
             ' and no other action required
         Else
             If errorActive Then
                 If Not flashButtons(3) Then
-                    CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDRed.jpg")
+                    CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDRed.jpg")
                     flashButtons(3) = True
                     flashButtonTimer.Enabled = True
                 End If
@@ -201,7 +201,7 @@ Partial Public Class MainForm
                 ' Both case error states must be clear before the flash stops and the LED returns
                 ' to green.
                 If flashButtons(3) And (Not caseTecCntrlErrorState) And (Not caseTecTlimitState) Then
-                    CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                    CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
                     flashButtons(3) = False
                 End If
             End If
@@ -244,13 +244,13 @@ Partial Public Class MainForm
         Select Case requestedState
             Case 0
                 laserOn = False
-                LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
             Case 1
                 laserOn = True
             Case 2
                 If laserOn Then
                     laserOn = False
-                    LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                    LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                 Else
                     laserOn = True
                 End If
@@ -266,7 +266,7 @@ Partial Public Class MainForm
                 ' Application.DoEvents in the loop below would let measurement timer ticks run.
                 ' Stopping the timer keeps their instrument traffic out of the read-back polling.
                 measureTimer.Enabled = False ' disable timer while polling Red Pitaya for laser on state read-back
-                LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                LaserButtonLedPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
                 ' flashButtons(0) flashes the laser button while the instrument is being polled
                 ' for the on state.
                 flashButtons(0) = True
@@ -282,18 +282,18 @@ Partial Public Class MainForm
                     ' A failed read of flag 48 shows a red LED and ends polling. laserOn then
                     ' holds whatever the failed read left in it.
                     If readFlag(48, laserOn) Then
-                        LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDRed.jpg")
+                        LaserButtonLedPictureBox.Load(directory & "/ButtonLEDRed.jpg")
                         Exit Do
                     End If
                     If laserOn Then
-                        LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+                        LaserButtonLedPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
                         Exit Do
                     End If
                     ' laserGoingOn cleared from outside the loop means the turn-on was abandoned.
                     ' The off state is then sent again so the instrument matches the cleared
                     ' laserOn.
                     If laserGoingOn = False Then
-                        LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                        LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                         laserOn = False
                         sendFlag(47, laserOn) ' this forces the TEC off again if we got turned off by firmware
                         Exit Do
@@ -301,7 +301,7 @@ Partial Public Class MainForm
                     ' Polling gives up once laserGoingOnCounter passes 10, i.e. on its 11th count,
                     ' and shows the LED as off.
                     If (laserGoingOnCounter > 10) Then
-                        LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                        LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                         Exit Do
                     End If
                 Loop
@@ -313,7 +313,7 @@ Partial Public Class MainForm
                 ' Turning off cancels both laser-related flashes.
                 If flashButtons(0) Then flashButtons(0) = False
                 If flashButtons(1) Then flashButtons(1) = False
-                LaserButtonLedPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+                LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
             End If
             ' The measurement timer is turned back on whenever tab index 2 is selected, whatever
             ' its state when this procedure started.
@@ -347,9 +347,9 @@ Partial Public Class MainForm
         ' If the read-back fails, tecOn keeps the requested value and the LED is left as it was.
         If readFlag(107, tecOn) Then Exit Sub
         If tecOn Then
-            TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+            TECButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
         Else
-            TECButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+            TECButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
         End If
     End Sub
 
@@ -379,9 +379,9 @@ Partial Public Class MainForm
         ' On a failed read-back, caseTecOn keeps the requested value and the LED is not updated.
         If readFlag(205, caseTecOn) Then Exit Sub
         If caseTecOn Then
-            CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDGreen.jpg")
+            CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
         Else
-            CaseButtonLEDPictureBox.LoadAsync(directory & "\ButtonLEDOff.jpg")
+            CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDOff.jpg")
         End If
     End Sub
 
@@ -424,7 +424,7 @@ Partial Public Class MainForm
         If instrumentAttached Then
             ' and try to close if it is (clicking the 'Disconnect' button)
             disconnectInst()
-            DisconnectButton.Image = Image.FromFile(directory & "\SmallButtonOff.jpg")
+            DisconnectButton.Image = Image.FromFile(directory & "/SmallButtonOff.jpg")
             ' All ten logList entries are cleared along with the log file, so reconnecting starts
             ' with no quantities selected for logging.
             If logFile IsNot Nothing Then logFile.Close() ' close log file if in use
@@ -441,7 +441,7 @@ Partial Public Class MainForm
             ' initUSBCommunications.
             If mySerialPort.IsOpen Then
                 ' if instrument connected...
-                DisconnectButton.Image = Image.FromFile(directory & "\SmallButtonOn.jpg")
+                DisconnectButton.Image = Image.FromFile(directory & "/SmallButtonOn.jpg")
                 instrumentAttached = True
                 measureTimer.Enabled = True
                 flashButtonTimer.Enabled = True
@@ -461,7 +461,7 @@ Partial Public Class MainForm
             Else
                 ' if instrument not connected...
                 instrumentAttached = False
-                DisconnectButton.Image = Image.FromFile(directory & "\SmallButtonOff.jpg")
+                DisconnectButton.Image = Image.FromFile(directory & "/SmallButtonOff.jpg")
                 ' msgTimer is started only when the connection attempt fails.
                 msgTimer.Enabled = True     ' start msgTimer
             End If
@@ -498,7 +498,7 @@ Partial Public Class MainForm
         DescriptionRadioButton.Checked = False
         PortRadioButton.Checked = False
 
-        DisconnectButton.Image = Image.FromFile(directory & "\SmallButtonOff.jpg")  ' reflect current state graphically
+        DisconnectButton.Image = Image.FromFile(directory & "/SmallButtonOff.jpg")  ' reflect current state graphically
         ' The init calls run after instrumentAttached is cleared so each menu sees the
         ' disconnected state.
         initMenuStripButtons()                                                      ' reinitialize all menu buttons
@@ -571,10 +571,10 @@ Partial Public Class MainForm
     Private Sub MonitorPDBiasVButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MonitorPDBiasVButton.Click
         If monitorPDBiasOn Then
             monitorPDBiasOn = False
-            MonitorPDBiasVButton.Image = Image.FromFile(directory & "\SmallButtonOff.jpg")
+            MonitorPDBiasVButton.Image = Image.FromFile(directory & "/SmallButtonOff.jpg")
         Else
             monitorPDBiasOn = True
-            MonitorPDBiasVButton.Image = Image.FromFile(directory & "\SmallButtonOn.jpg")
+            MonitorPDBiasVButton.Image = Image.FromFile(directory & "/SmallButtonOn.jpg")
         End If
         sendFlag(51, monitorPDBiasOn)
     End Sub
@@ -682,10 +682,10 @@ Partial Public Class MainForm
     Private Sub ModulationStateButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModulationStateButton.Click
         If laserModulationOn Then
             laserModulationOn = False
-            ModulationStateButton.Image = Image.FromFile(directory & "\SmallButtonOff.jpg")
+            ModulationStateButton.Image = Image.FromFile(directory & "/SmallButtonOff.jpg")
         Else
             laserModulationOn = True
-            ModulationStateButton.Image = Image.FromFile(directory & "\SmallButtonOn.jpg")
+            ModulationStateButton.Image = Image.FromFile(directory & "/SmallButtonOn.jpg")
         End If
         sendFlag(49, laserModulationOn)
     End Sub

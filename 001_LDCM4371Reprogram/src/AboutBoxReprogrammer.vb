@@ -1,0 +1,4 @@
+' The About box shown from Form1's About menu.
+Public Class AboutBoxReprogrammer
+    Inherits AboutBox
+End Class
