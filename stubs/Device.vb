@@ -268,8 +268,10 @@ Public Class Device
                     EraseFlash(address And &HFF80, (address And &HFF80) + &H80)
                 End If
             Case &H12
-                ' Programming only clears bits, and every byte is verified after it is written.
-                If Not loaderUnlocked OrElse address < &H1000 OrElse address + data.Length > &H10000 Then
+                ' Words only: an even count at an even address. Programming only clears bits, and
+                ' every byte is verified after it is written.
+                If Not loaderUnlocked OrElse address < &H1000 OrElse address + data.Length > &H10000 OrElse
+                   (address Or data.Length) Mod 2 <> 0 Then
                     loaderRefused = True
                 Else
                     For index As Integer = 0 To data.Length - 1

@@ -4,7 +4,7 @@
 ' program. Every answer is computed from the simulated state in Device.
 Imports System.IO
 
-Module Instrument
+Public Module Instrument
 
     Const SYNC_CHAR As Integer = &H80
     Const BSL_ACK As Byte = &H90

@@ -38,7 +38,11 @@ Public NotInheritable Class Ui
         Dim target As Control = LoopTarget()
         Dim pending As IAsyncResult = target.BeginInvoke(work)
         If Not pending.AsyncWaitHandle.WaitOne(seconds * 1000) Then Throw New TimeoutException("UI work did not finish")
-        Return CType(target.EndInvoke(pending), T)
+        Try
+            Return CType(target.EndInvoke(pending), T)
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
     End Function
 
     Public Shared Sub Run(ByVal work As Action, Optional ByVal seconds As Integer = 120)

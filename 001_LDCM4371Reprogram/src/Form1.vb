@@ -58,7 +58,7 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Resolved against the working directory at launch.
-        instructionsPath = My.Computer.FileSystem.CurrentDirectory & "\LDCM43xxProgrammerGuide.pdf"
+        instructionsPath = My.Computer.FileSystem.CurrentDirectory & "/LDCM43xxProgrammerGuide.pdf"
         PortTextBox.Text = My.Settings.LastPortNumber
         crcInit()
         ConnectButton.Enabled = True
@@ -609,15 +609,15 @@ Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Progress maximum is 1 plus one step per chunk. Example: a 1000-byte block adds
-    ''' Ceiling(999/250) = 4, giving 5. Four writes then move Value from 1 to 5.
+    ''' Progress maximum is 1 plus one step per chunk. Example: a 1001-byte block adds
+    ''' Ceiling(1001/250) = 5, giving 6. Five writes then move Value from 1 to 6.
     ''' </summary>
     Private Sub calcTotalBuffers()
         Dim numBuffers As Integer = 1
 
         For buffCntr As Integer = 0 To totalBlocks - 1
-            If (pgmData(buffCntr).byteCnt - 1) > MAX_BUFFER_SIZE Then
-                numBuffers = numBuffers + Math.Ceiling((pgmData(buffCntr).byteCnt - 1) / 250)
+            If pgmData(buffCntr).byteCnt > MAX_BUFFER_SIZE Then
+                numBuffers = numBuffers + Math.Ceiling(pgmData(buffCntr).byteCnt / 250)
             Else
                 numBuffers = numBuffers + 1
             End If

@@ -81,7 +81,7 @@ Public Class Form1
     Const ERROR_TITLE As String = "DALSALIN Programmer Error Message"
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        instructionsPath = My.Computer.FileSystem.CurrentDirectory & "\LDCM43xxProgrammerGuide.pdf"
+        instructionsPath = My.Computer.FileSystem.CurrentDirectory & "/LDCM43xxProgrammerGuide.pdf"
 
         PortTextBox.Text = My.Settings.LastPortNumber
         ProductComboBox.SelectedIndex = CInt(My.Settings.LastProductIndex)
@@ -91,6 +91,7 @@ Public Class Form1
 
     Private Sub Form1_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         My.Settings.LastPortNumber = PortTextBox.Text
+        My.Settings.LastProductIndex = CStr(ProductComboBox.SelectedIndex)
         Try
             ' mySerialPort is Nothing if Connect was never used, and the empty Catch covers that
             ' as well as close errors.
@@ -742,7 +743,7 @@ Public Class Form1
 
     ''' <summary>
     ''' Sets the progress maximum to one start step plus the chunks for each block. A 600-byte block
-    ''' gives Ceiling(599 / 250) = 3, matching writes of 250, 250 and 100 bytes, for a maximum of 4.
+    ''' gives Ceiling(600 / 250) = 3, matching writes of 250, 250 and 100 bytes, for a maximum of 4.
     ''' </summary>
     Private Sub calcTotalBuffers()
 
@@ -750,8 +751,8 @@ Public Class Form1
 
         For index As Integer = 0 To totalBlocks - 1
 
-            If pgmData(index).byteCnt - 1 > MAX_BUFFER_SIZE Then
-                totalBuffers = totalBuffers + Math.Ceiling((pgmData(index).byteCnt - 1) / MAX_BUFFER_SIZE)
+            If pgmData(index).byteCnt > MAX_BUFFER_SIZE Then
+                totalBuffers = totalBuffers + Math.Ceiling(pgmData(index).byteCnt / MAX_BUFFER_SIZE)
             Else
                 totalBuffers = totalBuffers + 1
             End If
