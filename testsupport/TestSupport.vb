@@ -195,7 +195,12 @@ Public Module Members
     End Function
 
     Public Sub SetMember(ByVal target As Object, ByVal name As String, ByVal value As Object)
-        FieldOf(target.GetType(), name).SetValue(target, value)
+        Dim found As PropertyInfo = target.GetType().GetProperty(name, flags)
+        If found IsNot Nothing Then
+            found.SetValue(target, value, Nothing)
+        Else
+            FieldOf(target.GetType(), name).SetValue(target, value)
+        End If
     End Sub
 
     ''' <summary>Calls a method; ByRef arguments come back in the array passed.</summary>

@@ -84,6 +84,7 @@ Public Class LogMeasurements
             Else
                 ' With nothing selected, the file is closed holding only the serial number line.
                 MainForm.logFile.Close()
+                MainForm.logFile = Nothing
             End If
         Else
             For i As Integer = 0 To 8
@@ -107,6 +108,7 @@ Public Class LogMeasurements
                     MainForm.logFile.WriteLine("Instrument Serial Number :, " + MainForm.serialNumber)
                 Catch ex As Exception
                     MainForm.logFile.Close()
+                    MainForm.logFile = Nothing
                     MsgBox("Open Log File : " + ex.Message, MsgBoxStyle.Exclamation, "LDCM-4371 Error Message")
                 End Try
             End If

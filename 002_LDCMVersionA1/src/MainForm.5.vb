@@ -862,11 +862,9 @@ Partial Public Class MainForm
         Dim portName As String
 
         newInstrument = AttachedInstrumentsListBox.SelectedIndex
-        ' lastInstrument is Static and starts at 0. Clicking the already selected entry does
-        ' nothing.
-        Static lastInstrument As Integer = 0
+        ' Clicking the already selected entry does nothing.
 
-        If newInstrument <> lastInstrument Then                                 ' Check if last selected instrument is same as new instrument selected
+        If newInstrument <> selectedInstrument Then                             ' Check if selected instrument is same as new instrument selected
             ' The progress bar steps from 0 to 100 as each menu is reloaded. The new index is
             ' stored only after every menu has loaded.
             ChangeInstrumentProgressBar.Value = 0
@@ -900,10 +898,6 @@ Partial Public Class MainForm
             Else                                                                ' Instrument disconnected
                 removeInstrument(newInstrument)
             End If
-
-            ' lastInstrument is updated even when the instrument was removed, so the index now
-            ' refers to whatever shifted into that slot.
-            lastInstrument = newInstrument
         End If
     End Sub
 

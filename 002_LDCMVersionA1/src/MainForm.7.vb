@@ -87,7 +87,7 @@ Partial Public Class MainForm
                     d_temp = configBinaryReader.ReadDouble()
                     If d_temp <> mdResponsivity Then
                         mdResponsivity = d_temp
-                        LaserPSetpointTextBox.Text = displayDouble(mdResponsivity, "N3")
+                        MDResponsivityMaskedTextBox.Text = displayDouble(mdResponsivity, "N3")
                         sendFloat(SET_MONITOR_RESPONSIVITY, mdResponsivity)
                     End If
 
@@ -198,6 +198,7 @@ Partial Public Class MainForm
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> cathodePinThree Then
                         cathodePinThree = l_temp
+                        Cathode12RadioButton.Checked = Not cathodePinThree
                         Cathode3RadioButton.Checked = cathodePinThree
                         sendFlag(SET_CATHODE_TYPE, cathodePinThree)
                     End If
@@ -619,10 +620,10 @@ Partial Public Class MainForm
         If logFile IsNot Nothing Then
             If readLaserMeasurements() Then
                 updatePerformed = False
-                ' logList 2, 3 and 4 select I, V and P, in that column order. With logadc set,
+                ' logList 1, 2 and 3 select I, V and P, in that column order. With logadc set,
                 ' each value is followed by its raw ADC integer, so one selected value adds two
                 ' comma-terminated fields.
-                If logList(2) = True Then
+                If logList(1) = True Then
                     logDataLine &= measuredLaserI & ", "
                     If logadc Then
                         If readInteger(QUERY_LASER_I_ADC, localtmp) Then
@@ -631,7 +632,7 @@ Partial Public Class MainForm
                         logDataLine &= localtmp & ", "
                     End If
                 End If
-                If logList(3) = True Then
+                If logList(2) = True Then
                     logDataLine &= measuredLaserV & ", "
                     If logadc Then
                         If readInteger(QUERY_LASER_V_ADC, localtmp) Then
@@ -640,7 +641,7 @@ Partial Public Class MainForm
                         logDataLine &= localtmp & ", "
                     End If
                 End If
-                If logList(4) = True Then
+                If logList(3) = True Then
                     logDataLine &= measuredLaserP & ", "
                     If logadc Then
                         If readInteger(QUERY_LASER_P_ADC, localtmp) Then
@@ -773,9 +774,9 @@ Partial Public Class MainForm
         If logFile IsNot Nothing Then
             If readTecMeasurements() Then
                 updatePerformed = False
-                ' logList 5, 6 and 7 select T, V and I, so the TEC columns run V before I, whereas
+                ' logList 4, 5 and 6 select T, V and I, so the TEC columns run V before I, whereas
                 ' the laser columns run I, V, P.
-                If logList(5) = True Then
+                If logList(4) = True Then
                     logDataLine &= measuredTecT & ", "
                     If logadc Then
                         If readInteger(QUERY_TEC_T_ADC, localtmp) Then
@@ -784,7 +785,7 @@ Partial Public Class MainForm
                         logDataLine &= localtmp & ", "
                     End If
                 End If
-                If logList(6) = True Then
+                If logList(5) = True Then
                     logDataLine &= measuredTecV & ", "
                     If logadc Then
                         If readInteger(QUERY_TEC_V_ADC, localtmp) Then
@@ -793,7 +794,7 @@ Partial Public Class MainForm
                         logDataLine &= localtmp & ", "
                     End If
                 End If
-                If logList(7) = True Then
+                If logList(6) = True Then
                     logDataLine &= measuredTecI & ", "
                     If logadc Then
                         If readInteger(QUERY_TEC_I_ADC, localtmp) Then

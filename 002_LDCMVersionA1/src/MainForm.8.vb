@@ -88,16 +88,16 @@ Partial Public Class MainForm
         If logFile IsNot Nothing Then
             If readCaseMeasurements() Then
                 measurementsGood = False
-                ' logList(8) and logList(9) select the case temperature and voltage columns. With
+                ' logList(7) and logList(8) select the case temperature and voltage columns. With
                 ' logadc set, each value is followed by its raw ADC reading, e.g. "25.3, 2048, ".
-                If logList(8) Then ' if case temperature quantity is to be logged
+                If logList(7) Then ' if case temperature quantity is to be logged
                     logDataLine = logDataLine & measuredCaseTecT & ", " ' append measurement
                     If logadc Then
                         If readInteger(QUERY_CASE_T_ADC, p) Then Return False
                         logDataLine = logDataLine & p & ", "
                     End If
                 End If
-                If logList(9) Then ' if voltage quantity is to be logged
+                If logList(8) Then ' if voltage quantity is to be logged
                     logDataLine = logDataLine & measuredCaseTecV & ", " ' append measurement
                     If logadc Then
                         If readInteger(QUERY_CASE_V_ADC, p) Then Return False
@@ -428,6 +428,7 @@ Partial Public Class MainForm
             ' All ten logList entries are cleared along with the log file, so reconnecting starts
             ' with no quantities selected for logging.
             If logFile IsNot Nothing Then logFile.Close() ' close log file if in use
+            logFile = Nothing
             For index = 0 To 9
                 logList(index) = False ' disable all log options
             Next
@@ -604,6 +605,7 @@ Partial Public Class MainForm
         Else
             LogMeasurements.Close()
             If logFile IsNot Nothing Then logFile.Close()
+            logFile = Nothing
         End If
         If togglingTimer Then
             measureTimer.Enabled = True

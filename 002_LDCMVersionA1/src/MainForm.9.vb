@@ -166,7 +166,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub TecTSetpointTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TecTSetpointTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TecTSetpointTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             If validateDoubleValue(tecT, TecTSetpointTextBox, settingType.TECT, "Internal TEC Temperature Setpoint") Then
                 sendFloat(116, tecT)
@@ -176,7 +176,7 @@ Partial Public Class MainForm
             End If
         End If
     End Sub
-    Private Sub TecTSetpointTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TecTSetpointTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TecTSetpointTextBox.Leave
         If validateDoubleValue(tecT, TecTSetpointTextBox, settingType.TECT, "Internal TEC Temperature Setpoint") Then
             sendFloat(116, tecT)
             If Not readInteger(119, tecTdac) Then TecTSetDACNumericUpDown.Value = displayInteger(tecTdac)
@@ -186,7 +186,7 @@ Partial Public Class MainForm
     ''' The raw DAC is sent, and the temperature setpoint the device derives from it is read back
     ''' into the text box.
     ''' </summary>
-    Private Sub TecTSetDACNumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TecTSetDACNumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TecTSetDACNumericUpDown.ValueChanged
         If tecTdac <> -1 Then 'prevent when assigning the current value at startup
             If TecTSetDACNumericUpDown.Value <> tecTdac Then
                 tecTdac = TecTSetDACNumericUpDown.Value
@@ -195,35 +195,35 @@ Partial Public Class MainForm
             End If
         End If
     End Sub
-    Private Sub TecTLimitTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TecTLimitTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TecTLimitTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' The limit is checked against the TECT entry, so it has the same bounds as the
             ' setpoint.
             If validateDoubleValue(tecTlimit, TecTLimitTextBox, settingType.TECT, "Internal TEC Temperature Limit") Then sendFloat(124, tecTlimit)
         End If
     End Sub
-    Private Sub TecTLimitTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TecTLimitTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TecTLimitTextBox.Leave
         ' The limit is checked against the TECT entry, so it has the same bounds as the setpoint.
         If validateDoubleValue(tecTlimit, TecTLimitTextBox, settingType.TECT, "Internal TEC Temperature Limit") Then sendFloat(124, tecTlimit)
     End Sub
-    Private Sub TecVLimitTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TecVLimitTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TecVLimitTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             If validateDoubleValue(tecVlimit, TecVLimitTextBox, settingType.TECV, "Internal TEC Voltage Limit") Then sendFloat(126, tecVlimit)
         End If
     End Sub
-    Private Sub TecVLimitTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TecVLimitTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TecVLimitTextBox.Leave
         If validateDoubleValue(tecVlimit, TecVLimitTextBox, settingType.TECV, "Internal TEC Voltage Limit") Then sendFloat(126, tecVlimit)
     End Sub
-    Private Sub SHSCATextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SHSCATextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SHSCATextBox.Leave
         ' Nothing is sent unless the constant actually changed.
         If steinhartChanged(SHSCATextBox, tecStnHrtCnstA) Then
             sendFloat(128, tecStnHrtCnstA)
         End If
     End Sub
-    Private Sub SHSCBTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SHSCBTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SHSCBTextBox.Leave
         If steinhartChanged(SHSCBTextBox, tecStnHrtCnstB) Then sendFloat(130, tecStnHrtCnstB)
     End Sub
-    Private Sub SHSCCTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SHSCCTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SHSCCTextBox.Leave
         If steinhartChanged(SHSCCTextBox, tecStnHrtCnstC) Then sendFloat(132, tecStnHrtCnstC)
     End Sub
     ''' <summary>
@@ -250,18 +250,18 @@ Partial Public Class MainForm
             Return False
         End If
     End Function
-    Private Sub TecGainSetpointTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TecGainSetpointTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TecGainSetpointTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             If validateDoubleValue(tecGain, TecGainSetpointTextBox, settingType.TECGain, "Internal TEC Gain Setpoint") Then _
                  sendFloat(120, tecGain)
         End If
     End Sub
-    Private Sub TecGainSetpointTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TecGainSetpointTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TecGainSetpointTextBox.Leave
         If validateDoubleValue(tecGain, TecGainSetpointTextBox, settingType.TECGain, "Internal TEC Gain Setpoint") Then _
         sendFloat(120, tecGain)
     End Sub
 
-    Private Sub CaseTecTSetpointTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CaseTecTSetpointTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CaseTecTSetpointTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             If validateDoubleValue(caseTecT, CaseTecTSetpointTextBox, settingType.CaseT, "Case TEC Temperature Setpoint") Then
                 sendFloat(212, caseTecT)
@@ -269,7 +269,7 @@ Partial Public Class MainForm
             End If
         End If
     End Sub
-    Private Sub CaseTecTSetpointTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CaseTecTSetpointTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaseTecTSetpointTextBox.Leave
         If validateDoubleValue(caseTecT, CaseTecTSetpointTextBox, settingType.CaseT, "Case TEC Temperature Setpoint") Then
             sendFloat(212, caseTecT)
             ' The spinner is refreshed only when readInteger returns False.
@@ -280,7 +280,7 @@ Partial Public Class MainForm
     ''' The raw DAC is sent, and the case temperature setpoint the device derives from it is read
     ''' back.
     ''' </summary>
-    Private Sub CaseTecTSetDACNumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CaseTecTSetDACNumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaseTecTSetDACNumericUpDown.ValueChanged
         If caseTecTdac <> -1 Then 'prevent when assigning the current value at startup
             If CaseTecTSetDACNumericUpDown.Value <> caseTecTdac Then
                 caseTecTdac = CaseTecTSetDACNumericUpDown.Value
@@ -289,14 +289,14 @@ Partial Public Class MainForm
             End If
         End If
     End Sub
-    Private Sub CaseTecTLimitTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CaseTecTLimitTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CaseTecTLimitTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' The limit is checked against the CaseT entry, so it has the same bounds as the
             ' setpoint.
             If validateDoubleValue(caseTecTlimit, CaseTecTLimitTextBox, settingType.CaseT, "Case TEC Temperature Limit") Then sendFloat(216, caseTecTlimit)
         End If
     End Sub
-    Private Sub caseTecTLimitTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub caseTecTLimitTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaseTecTLimitTextBox.Leave
         ' The limit is checked against the CaseT entry, so it has the same bounds as the setpoint.
         If validateDoubleValue(caseTecTlimit, CaseTecTLimitTextBox, settingType.CaseT, "Case TEC Temperature Limit") Then sendFloat(216, caseTecTlimit)
     End Sub
