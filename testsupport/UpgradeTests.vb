@@ -165,6 +165,23 @@ Public Class UpgradeTests
     End Sub
 
     <Fact>
+    Public Sub SettingsAreRememberedForTheNextStart()
+        Dim program As Reflection.Assembly = GetType(Form1).Assembly
+        form = Ui.StartProgram(program)
+        Ui.Run(Sub()
+                   For Each remembered As KeyValuePair(Of String, String) In Version.REMEMBERED
+                       Member(form, remembered.Key).Text = remembered.Value
+                   Next
+                   form.Close()
+               End Sub)
+        form = Ui.StartProgram(program)
+        Assert.Equal(Version.REMEMBERED.Values, Ui.Run(Function() Version.REMEMBERED.Keys.Select(Function(name) CStr(Member(form, name).Text)).ToArray()))
+        ' They reach the disk when the program ends.
+        Dim application As Object = Activator.CreateInstance(program.GetTypes().First(Function(type) type.Name = "MyApplication"), True)
+        Assert.True(CBool(Member(application, "SaveMySettingsOnExit")))
+    End Sub
+
+    <Fact>
     Public Sub ValidationAcceptsAGoodImageAndRefusesBrokenOnes()
         form = Ui.StartProgram(GetType(Form1).Assembly)
         Dim good As List(Of String) = ImageLines(blocks)

@@ -5,6 +5,8 @@ Public Module Version
     Public Const CHECK_CRC As Integer = &H4B37
     ' The product comes from the combo box, the new version from the file name.
     Public Const IMAGE_NAME As String = "abc01_02.txt"
+    ' What Form1 stores in My.Settings on closing.
+    Public ReadOnly REMEMBERED As New Dictionary(Of String, String) From {{"PortTextBox", "COM7"}, {"ProductComboBox", "LDCM-4381"}}
     ' The instrument's firmware does not answer the LDS-7200's queries.
     Public ReadOnly SILENT_FIRMWARE As String() = {}
 
