@@ -91,6 +91,7 @@ Public Class Device
     ''' </summary>
     Public Function Handle(ByVal header As Byte, ByVal data() As Byte) As Byte()
         If flash(&HFFFE) = &HFF AndAlso flash(&HFFFF) = &HFF Then Return Nothing
+        ' The firmware runs again, so the loader starts locked next time.
         loaderUnlocked = False
         Update()
 
@@ -237,6 +238,7 @@ Public Class Device
     ''' telling NAK from ACK.
     ''' </summary>
     Public Function Loader(ByVal command As Byte, ByVal address As Integer, ByVal info As Integer, ByVal data() As Byte) As Byte()
+        ' The loader runs instead of the firmware, whose unlock is then gone.
         firmwareUnlocked = False
         loaderRefused = False
         Select Case command
