@@ -72,10 +72,6 @@ Public MustInherit Class SessionTest
         If Ui.Run(Function() CBool(Member(Main, "instrumentAttached"))) Then Click("DisconnectButton")
     End Sub
 
-    Protected Function Ctl(ByVal name As String) As Object
-        Return Ui.Run(Function() Member(Main, name))
-    End Function
-
     Protected Function Shown(ByVal name As String) As String
         Return Ui.Run(Function() CStr(Member(Main, name).Text))
     End Function
