@@ -182,9 +182,15 @@ Public Module Instrument
         Return True
     End Function
 
-    ' Each reply leaves in one write, as the programs read whole replies at once.
+    ' A reply reaches the port in pieces, as over a serial line: its first half, then the rest a
+    ' few milliseconds later.
     Private Sub Send(ByVal bytes() As Byte)
-        output.Write(bytes, 0, bytes.Length)
+        Dim half As Integer = (bytes.Length + 1) \ 2
+        output.Write(bytes, 0, half)
+        output.Flush()
+        If half = bytes.Length Then Return
+        Threading.Thread.Sleep(5)
+        output.Write(bytes, half, bytes.Length - half)
         output.Flush()
     End Sub
 

@@ -120,6 +120,22 @@ Public Class UpgradeTests
     End Sub
 
     <Fact>
+    Public Sub ImageThatBreaksTheRunIsReportedAndThePortFreed()
+        ' Data before the first address line has no block to go into.
+        Connect(WriteImage(ImageLines(blocks).Skip(1)), {})
+        Assert.StartsWith("Can't Open Port : COM5", Dialogs.Messages.Single())
+        Assert.False(Ui.Run(Function() CType(Member(form, "mySerialPort"), IO.Ports.SerialPort).IsOpen))
+        Assert.True(Ui.Run(Function() CBool(Member(form, "ConnectButton").Enabled)))
+    End Sub
+
+    <Fact>
+    Public Sub FiveFailedAttemptsAreReported()
+        ' The boot-strap loader writes nothing below &H1000.
+        Connect(WriteImage(ImageLines(New Dictionary(Of Integer, Byte()) From {{&H800, Pattern(32, 5)}})), {})
+        Assert.Equal("Error - Programming Failed", Dialogs.Messages.Last())
+    End Sub
+
+    <Fact>
     Public Sub PortNameMustBeComFollowedByANumber()
         form = Ui.StartProgram(GetType(Form1).Assembly)
         For Each name As String In {"PORT5", "COM", "COMX"}
@@ -185,7 +201,8 @@ Public Class UpgradeTests
     Public Sub ValidationAcceptsAGoodImageAndRefusesBrokenOnes()
         form = Ui.StartProgram(GetType(Form1).Assembly)
         Dim good As List(Of String) = ImageLines(blocks)
-        ' A refused file stays open, so each image gets a file of its own.
+        ' validateFile leaves a refused file open (the run's end closes it), so each image gets a
+        ' file of its own.
         Dim validate = Function(lines As IEnumerable(Of String))
                            Return Ui.Run(Function()
                                              SetMember(form, "pgmFile", New StreamReader(WriteImage(lines, Path.GetRandomFileName())))

@@ -134,6 +134,7 @@ Public Class Form1
                         loadFile()
                     Catch ex As Exception
                         MsgBox("Can't Open Port : " & portName & vbCrLf & ex.Message)
+                        resetUI(True)
                     End Try
                 Else
                     MsgBox("Invalid Port Name : COM must be followed by a valid number")
@@ -170,6 +171,7 @@ Public Class Form1
             If mySerialPort.IsOpen Then
                 mySerialPort.Close()
             End If
+            If pgmFile IsNot Nothing Then pgmFile.Close()
         Catch ex As Exception
             'do nothing
         End Try
@@ -177,8 +179,9 @@ Public Class Form1
 
     ''' <summary>
     ''' Sends a CRC-framed message to the running firmware. txMsg(0) is the full frame length,
-    ''' including the two CRC bytes appended here, low byte first. Returns True only if one Read
-    ''' returns exactly rxLength bytes whose CRC checks.
+    ''' including the two CRC bytes appended here, low byte first. Reads until rxLength bytes or the
+    ''' reply's own length have come, and returns True only for exactly rxLength bytes whose CRC
+    ''' checks.
     ''' </summary>
     Private Function doTxMsg(ByVal txMsg As Byte(), ByRef rxMsg As Byte(), ByVal rxLength As Integer, ByVal chkTimeout As Boolean) As Boolean
         Dim retCRC As Byte() = New Byte(1) {}
@@ -194,6 +197,9 @@ Public Class Form1
             mySerialPort.DiscardInBuffer()
             mySerialPort.Write(txMsg, 0, txMsg(0))
             numBytesRead = mySerialPort.Read(rxMsg, 0, rxLength)
+            Do While numBytesRead < rxLength And numBytesRead < rxMsg(0)
+                numBytesRead += mySerialPort.Read(rxMsg, numBytesRead, rxLength - numBytesRead)
+            Loop
             If numBytesRead = rxLength Then
                 retCRC = calcCRC(rxMsg, rxLength)
                 ' Running the CRC over a reply that includes its own low-first CRC leaves a zero
@@ -270,6 +276,7 @@ Public Class Form1
                 pgmFile = New IO.StreamReader(fullPath)
             Catch ex As Exception
                 MsgBox("Error Opening Program File" & vbCrLf & ex.Message)
+                resetUI(True)
                 Return
             End Try
 
@@ -289,14 +296,14 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Expects names like PPPMM?mm: a 3-character product code, major at 3-4, minor at 6-7. A known
-    ''' prefix with fewer than 8 characters throws.
+    ''' Expects names like PPPMM?mm: a 3-character product code, major at 3-4, minor at 6-7. A
+    ''' shorter name shows what it has.
     ''' </summary>
     Private Sub displayFileInfo(ByVal fileName As String)
         Dim product As String
 
         FileNameTextBox.Text = fileName
-        product = fileName.Substring(0, 3)
+        product = Mid(fileName, 1, 3)
 
         Select Case product
             Case "L71"
@@ -311,8 +318,8 @@ Public Class Form1
                 oldMinorVTextBox.Text = "N/A"
                 Return
         End Select
-        newMajorVTextBox.Text = fileName.Substring(3, 2)
-        newMinorVTextBox.Text = fileName.Substring(6, 2)
+        newMajorVTextBox.Text = Mid(fileName, 4, 2)
+        newMinorVTextBox.Text = Mid(fileName, 7, 2)
     End Sub
 
     Private Function validateFile() As Boolean
@@ -464,6 +471,7 @@ Public Class Form1
                     password(i) = &HFF
                 Next
             Next
+            MsgBox("Error - Programming Failed", MsgBoxStyle.Critical, "Fatal Error")
         Else
             MsgBox("Error - Unable to verify BSL Version", MsgBoxStyle.Critical, "Fatal Error")
         End If
@@ -708,11 +716,15 @@ Public Class Form1
         ResponseTextBox.Text = "Transmit Verify BSL Version"
         Me.Refresh()
         ' The 22 reply bytes are read here because bslTxRx does not wait for an ACK on this
-        ' command. Hex drops leading zeros, so the id text only matches for bytes without a
-        ' leading zero nibble.
+        ' command, and they may come in pieces. Hex drops leading zeros, so the id text only
+        ' matches for bytes without a leading zero nibble.
         If bslTxRx(BSL_VERSION, 0, 0, 0, rxMsg) Then
             Try
-                If (mySerialPort.Read(byteArray, 0, &H16) = &H16) Then
+                Dim bytesRead As Integer = mySerialPort.Read(byteArray, 0, &H16)
+                Do While bytesRead < &H16
+                    bytesRead += mySerialPort.Read(byteArray, bytesRead, &H16 - bytesRead)
+                Loop
+                If (bytesRead = &H16) Then
                     bcdInstrumentType = Hex(byteArray(4)) & Hex(byteArray(5))
                     bcdBSLVersion = Hex(byteArray(14)) & "." & Hex(byteArray(15))
                     BSLVTextBox.Text = bcdBSLVersion

@@ -82,9 +82,11 @@ Public Class LogMeasurements
                 logFileString = LSet(logFileString, logFileString.Length - 2)
                 MainForm.logFile.WriteLine(logFileString)
             Else
-                ' With nothing selected, the file is closed holding only the serial number line.
+                ' With nothing selected, the file is closed holding only the serial number line, and
+                ' the main form's logging box is unticked.
                 MainForm.logFile.Close()
                 MainForm.logFile = Nothing
+                MainForm.LogDataCheckBox.Checked = False
             End If
         Else
             For i As Integer = 0 To 8
@@ -102,7 +104,11 @@ Public Class LogMeasurements
         saveFileDlg.Title = "Save LDCM-4371 Measurements File"
 
         If (saveFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
-            MainForm.logFile = New System.IO.StreamWriter(saveFileDlg.FileName)
+            Try
+                MainForm.logFile = New System.IO.StreamWriter(saveFileDlg.FileName)
+            Catch ex As Exception
+                MsgBox("Open Log File : " + ex.Message, MsgBoxStyle.Exclamation, "LDCM-4371 Error Message")
+            End Try
             If MainForm.logFile IsNot Nothing Then
                 Try
                     MainForm.logFile.WriteLine("Instrument Serial Number :, " + MainForm.serialNumber)

@@ -25,10 +25,8 @@ Partial Public Class MainForm
 
         Dim I As Integer
 
-        ' CurrentDirectory is the process working directory, which is not always the executable's
-        ' folder, so the button images below must be found relative to where the program was
-        ' started.
-        directory = My.Computer.FileSystem.CurrentDirectory 'get programs current directory to load images from
+        ' The button images and the manual lie beside the program, wherever it was started from.
+        directory = My.Application.Info.DirectoryPath 'get programs directory to load images from
 
         'set each error code to false 
         For I = 0 To 9

@@ -427,10 +427,14 @@ Partial Public Class MainForm
             mySerialPort.DiscardOutBuffer()
             mySerialPort.Write(txMsg, 0, txMsg(0))
             ' The first reply byte is the reply's total length. The rest is read only if it fits
-            ' in rxMsg; otherwise rxMsg(0) is zeroed so that callers see no valid header.
+            ' in rxMsg, as often as it takes to come in; otherwise rxMsg(0) is zeroed so that
+            ' callers see no valid header.
             rxMsg(0) = mySerialPort.ReadByte()
             If rxMsg(0) <= rxMsg.Length Then
-                mySerialPort.Read(rxMsg, 1, rxMsg(0) - 1)
+                Dim bytesRead As Integer = 1
+                Do While bytesRead < rxMsg(0)
+                    bytesRead += mySerialPort.Read(rxMsg, bytesRead, rxMsg(0) - bytesRead)
+                Loop
             Else
                 rxMsg(0) = 0 ' Bogus array index, clear response
             End If
@@ -913,10 +917,11 @@ Partial Public Class MainForm
 
         instrumentCount -= 1
         If instrumentCount > 0 Then                                         ' Are there more instruments on the list
-            ' The selection moves back one so it stays inside the shorter list, unless it is
-            ' already at the first entry.
-            If selectedInstrument <> 0 Then selectedInstrument -= 1         ' If we are not the first item of the list, 
+            ' The selection moves back one when an entry before it was removed, so it stays on the
+            ' instrument in use, whose port is opened again.
+            If selectedInstrument > removeInx Then selectedInstrument -= 1  ' If the removed item was before ours,
             populateInstrumentsAvailable()                                  ' update list and show previous available instrument
+            chkPortAvailable(portIdentifier(selectedInstrument).portName)
         Else
             ' With no instruments left, each menu is rebuilt from the instrumentAttached state.
             initMenuStripButtons()                                          ' If there aren't any more instruments

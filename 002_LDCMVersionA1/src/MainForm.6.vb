@@ -119,6 +119,7 @@ Partial Public Class MainForm
         ' until the timer is enabled again, for example by a refresh rate change.
         measureTimer.Enabled = False
         If readFlag(18, usbPowerSource) Then
+            measurementsActive = False
             Exit Sub
         End If
         If LdcmTabControl.SelectedIndex = 0 Then

@@ -41,6 +41,7 @@ Partial Public Class MainForm
                 If laserOn Then
                     exitChoice = MsgBox("LASER ON : Do You Want Perform Recall!", MsgBoxStyle.YesNo, WARNING_TITLE)
                     If Not exitChoice = MsgBoxResult.Yes Then
+                        myStream.Close()
                         Exit Sub
                     End If
                     sendFlag(47, False)

@@ -635,9 +635,9 @@ Partial Public Class MainForm
                 Cathode3RadioButton.Checked = cathodePinThree
                 warningResponse = MsgBox("LASER ON : Do You Want To Change Cathode!", MsgBoxStyle.YesNo, WARNING_TITLE)
                 If warningResponse = MsgBoxResult.No Then Exit Sub
-                ' When the change is accepted with the laser on, the laser-off flag is sent before
-                ' the new cathode setting.
-                sendFlag(47, False)
+                ' When the change is accepted with the laser on, the laser is turned off before the
+                ' new cathode setting is sent.
+                updateLaserState(0)
             End If
             Cathode12RadioButton.Checked = Not pin3
             Cathode3RadioButton.Checked = pin3
@@ -668,8 +668,8 @@ Partial Public Class MainForm
                 SetLaserModeCCRadioButton.Checked = laserImode
                 warningResponse = MsgBox("LASER ON : Do You Want To Change Mode!", MsgBoxStyle.YesNo, WARNING_TITLE)
                 If warningResponse = MsgBoxResult.No Then Exit Sub
-                ' The laser is sent off before the mode changes.
-                sendFlag(47, False)
+                ' The laser is turned off before the mode changes.
+                updateLaserState(0)
             End If
             SetLaserModeCPRadioButton.Checked = Not isCCmode
             SetLaserModeCCRadioButton.Checked = isCCmode

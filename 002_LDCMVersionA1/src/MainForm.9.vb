@@ -96,6 +96,9 @@ Partial Public Class MainForm
     Private Sub LaserModVSetpointTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LaserModVSetpointTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             If validateDoubleValue(modulationV, LaserModVSetpointTextBox, settingType.LModV, "Laser Modulation Voltage Setpoint") Then
+                ' The current maximum tracks 100 times the voltage setpoint, e.g. 0.25 allows up to
+                ' 25, whatever the readback returns.
+                settings(settingType.LModI).maxVal = 100 * modulationV
                 ' A voltage write changes both the attenuation DAC and the modulation current, so
                 ' both are read back.
                 sendFloat(73, modulationV)
@@ -104,9 +107,6 @@ Partial Public Class MainForm
                 ' Displays update only when readFloat returns False.
                 If Not readFloat(70, modulationI, 3) Then
                     LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
-                    ' The current maximum tracks 100 times the voltage setpoint, e.g. 0.25 allows
-                    ' up to 25. On Enter it changes only after a successful current readback.
-                    settings(settingType.LModI).maxVal = 100 * modulationV
                 End If
             End If
         End If

@@ -33,6 +33,13 @@ Public Class MeasurementTests
         Assert.InRange(first, 22.01, 24.99)
         Assert.InRange(second, first + 0.01, 25.0)
         Assert.Equal({"Heat", "22.00", "0.00"}, {Shown("TECLabel"), Shown("MeasuredCaseTecTTextBox"), Shown("MeasuredCaseTecVTextBox")})
+
+        ' A refresh that loses the instrument ends, and the rate can still be changed.
+        SelectTab(0)
+        PullPlug("/dev/ttyUSB0")
+        Assert.True(Ui.WaitFor(Function() Not CBool(Member(Main, "instrumentAttached"))))
+        Ui.Run(Sub() CType(Member(Main, "RefreshRateUpDown"), NumericUpDown).Value = 3, 10)
+        Ui.Run(Sub() CType(Member(Main, "RefreshRateUpDown"), NumericUpDown).Value = 2)
     End Sub
 
 End Class

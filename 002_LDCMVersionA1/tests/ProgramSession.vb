@@ -11,7 +11,11 @@ Public Class ProgramSession
 
     Public Sub New()
         Dialogs.Clear()
+        ' Started from elsewhere, as a shortcut may start it: the program finds its files beside it.
+        Dim started As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Path.GetTempPath()
         Main = CType(Ui.StartProgram(GetType(MainForm).Assembly), MainForm)
+        Environment.CurrentDirectory = started
         Ui.WaitFor(Function() Dialogs.Messages.Count > 0)
         StartMessages = Dialogs.Messages.ToList()
         StartAttached = Ui.Run(Function() CBool(Member(Main, "instrumentAttached")))
@@ -56,12 +60,17 @@ Public MustInherit Class SessionTest
     ''' <summary>Serves a stand-in on the port and presses Connect.</summary>
     Protected Sub AttachAt(ByVal port As String, ByVal ParamArray options() As String)
         Disconnect()
+        PullPlug(port)
+        attached.Add(New AttachedInstrument(port, options))
+        Click("DisconnectButton")
+    End Sub
+
+    ''' <summary>Takes the stand-in on the port away, as pulling its cable does.</summary>
+    Protected Sub PullPlug(ByVal port As String)
         For Each unit As AttachedInstrument In attached.Where(Function(served) served.Link = port).ToList()
             unit.Dispose()
             attached.Remove(unit)
         Next
-        attached.Add(New AttachedInstrument(port, options))
-        Click("DisconnectButton")
     End Sub
 
     Protected Sub Attach(ByVal ParamArray options() As String)

@@ -84,18 +84,23 @@ Public Class SystemSetupTests
     <Fact>
     Public Sub LoggingWritesTheHeaderAndALinePerRefreshUntilUnticked()
         Dim log As String = Path.Combine(folder, "log.txt")
+        ' Ticks the logging box, then in the window that opens the measurements given, and saves.
+        Dim logTo = Sub(file As String, measurements() As String)
+                        Click("LogDataCheckBox")
+                        Dim logForm As Form = Ui.Run(Function() Application.OpenForms.Cast(Of Form)().Single(Function(open) open.Name = "LogMeasurements"))
+                        Ui.Run(Sub()
+                                   For Each box As String In {"InternalTempCheckBox", "LDICheckBox", "LDVCheckBox", "LDPCheckBox", "TecTCheckBox",
+                                                              "TecVCheckBox", "TecICheckBox", "CaseTCheckBox", "CaseVCheckBox"}
+                                       CType(Member(logForm, box), CheckBox).Checked = measurements.Contains(box)
+                                   Next
+                               End Sub)
+                        Dialogs.OpenFile(file)
+                        Ui.Run(Sub() CallMember(Member(logForm, "saveFileButton"), "OnClick", EventArgs.Empty))
+                    End Sub
+        Dim logging = Function() Ui.Run(Function() {CType(Member(Main, "LogDataCheckBox"), CheckBox).Checked, Member(Main, "logFile") IsNot Nothing})
         Attach()
         SelectTab(0)
-        Click("LogDataCheckBox")
-        Dim logForm As Form = Ui.Run(Function() Application.OpenForms.Cast(Of Form)().Single(Function(open) open.Name = "LogMeasurements"))
-        Ui.Run(Sub()
-                   For Each box As String In {"InternalTempCheckBox", "LDICheckBox", "LDVCheckBox", "LDPCheckBox", "TecTCheckBox",
-                                              "TecVCheckBox", "TecICheckBox", "CaseTCheckBox", "CaseVCheckBox"}
-                       CType(Member(logForm, box), CheckBox).Checked = {"InternalTempCheckBox", "LDICheckBox", "TecTCheckBox", "CaseVCheckBox"}.Contains(box)
-                   Next
-               End Sub)
-        Dialogs.OpenFile(log)
-        Ui.Run(Sub() CallMember(Member(logForm, "saveFileButton"), "OnClick", EventArgs.Empty))
+        logTo(log, {"InternalTempCheckBox", "LDICheckBox", "TecTCheckBox", "CaseVCheckBox"})
         Refreshes(2)
         Click("LogDataCheckBox")
 
@@ -113,6 +118,13 @@ Public Class SystemSetupTests
         Ui.Run(Sub() Member(Main, "PwrSourceTextBox").Text = "")
         Refreshes(1)
         Assert.Equal("External", Shown("PwrSourceTextBox"))
+
+        ' With no measurement ticked, or a file that cannot be written, there is no logging.
+        logTo(Path.Combine(folder, "none.txt"), {})
+        Assert.Equal({False, False}, logging())
+        logTo(Path.Combine(folder, "gone", "log.txt"), {"LDICheckBox"})
+        Assert.Equal({False, False}, logging())
+        Assert.StartsWith("Open Log File : ", Dialogs.Messages.Single())
     End Sub
 
 End Class

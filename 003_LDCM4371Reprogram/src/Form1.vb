@@ -169,6 +169,7 @@ Public Class Form1
                         loadFile()
                     Catch ex As Exception
                         MsgBox("Can't Open Port : " + portName + vbCrLf + ex.Message)
+                        resetUI(True)
                     End Try
 
                 Else
@@ -210,6 +211,7 @@ Public Class Form1
 
         Try
             If mySerialPort.IsOpen Then mySerialPort.Close()
+            If pgmFile IsNot Nothing Then pgmFile.Close()
         Catch ex As Exception
         End Try
 
@@ -232,9 +234,12 @@ Public Class Form1
             mySerialPort.DiscardInBuffer()
             mySerialPort.Write(txMsg, 0, txMsg(0))
 
-            ' Read can return fewer bytes than requested, and a short read counts as failure here
-            ' rather than being retried.
+            ' Read can return fewer bytes than requested, so it is repeated until rxLength bytes or
+            ' the reply's own length have come.
             bytesRead = mySerialPort.Read(rxMsg, 0, rxLength)
+            Do While bytesRead < rxLength And bytesRead < rxMsg(0)
+                bytesRead += mySerialPort.Read(rxMsg, bytesRead, rxLength - bytesRead)
+            Loop
 
             If bytesRead = rxLength Then
 
@@ -335,6 +340,7 @@ Public Class Form1
                 pgmFile = New StreamReader(fileName)
             Catch ex As Exception
                 MsgBox("Error Opening Program File" + vbCrLf + ex.Message)
+                resetUI(True)
                 Exit Sub
             End Try
 
@@ -379,9 +385,9 @@ Public Class Form1
         End Select
 
         ' The new version comes from the file name: characters 3–4 are major and 6–7 minor, so
-        ' "abc12_34.txt" shows 12 and 34. Substring throws for names shorter than 8 characters.
-        newMajorVTextBox.Text = fileName.Substring(3, 2)
-        newMinorVTextBox.Text = fileName.Substring(6, 2)
+        ' "abc12_34.txt" shows 12 and 34. A shorter name shows what it has.
+        newMajorVTextBox.Text = Mid(fileName, 4, 2)
+        newMinorVTextBox.Text = Mid(fileName, 7, 2)
 
     End Sub
 
@@ -573,6 +579,8 @@ Public Class Form1
                 Next
 
             Next
+
+            MsgBox("Error - Programming Failed", MsgBoxStyle.Critical, "Fatal Error")
 
         Else
 
@@ -876,8 +884,11 @@ Public Class Form1
 
             Try
 
-                ' The version reply is read straight after the frame and must be exactly 22 bytes.
+                ' The version reply is read straight after the frame, until all 22 bytes have come.
                 readLength = mySerialPort.Read(verInfo, 0, 22)
+                Do While readLength < 22
+                    readLength += mySerialPort.Read(verInfo, readLength, 22 - readLength)
+                Loop
 
                 If readLength = 22 Then
 

@@ -77,8 +77,11 @@ Public Class LogMeasurements
                 heading = LSet(heading, heading.Length - 2)
                 MainForm.logFile.WriteLine(heading)
             Else
-                ' With no box ticked, no heading is written and the file is closed.
+                ' With no box ticked, no heading is written, the file is closed and the main form's
+                ' logging box is unticked.
                 MainForm.logFile.Close()
+                MainForm.logFile = Nothing
+                MainForm.LogDataCheckBox.Checked = False
             End If
         Else
             ' With no file chosen, all nine flags are cleared and the main form's logging box is
@@ -96,12 +99,17 @@ Public Class LogMeasurements
         dlgSave.Filter = "LDCM-4371 Log Measurement Files (*.txt)|*.txt|All files (*.*)|*.*"
         dlgSave.Title = "Save LDCM-4371 Measurements File"
         If dlgSave.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            MainForm.logFile = New StreamWriter(dlgSave.FileName)
+            Try
+                MainForm.logFile = New StreamWriter(dlgSave.FileName)
+            Catch ex As Exception
+                MsgBox("Open Log File : " & ex.Message, MsgBoxStyle.Exclamation, "LDCM-4371 Error Message")
+            End Try
             If MainForm.logFile IsNot Nothing Then
                 Try
                     MainForm.logFile.WriteLine("Instrument Serial Number :, " + MainForm.serialNumber)
                 Catch ex As Exception
                     MainForm.logFile.Close()
+                    MainForm.logFile = Nothing
                     MsgBox("Open Log File : " & ex.Message, MsgBoxStyle.Exclamation, "LDCM-4371 Error Message")
                 End Try
             End If
