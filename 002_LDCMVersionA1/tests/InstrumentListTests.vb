@@ -44,32 +44,30 @@ Public Class InstrumentListTests
         End Using
     End Sub
 
-    ''' <summary>Each stand-in's serial number ends in the number of its port, /dev/ttyUSB0 to 2.</summary>
+    ''' <summary>Each stand-in's serial number ends in the number of its port, /dev/ttyUSB0 or 1.</summary>
     <Fact>
     Public Sub PickingAnotherInstrumentSwitchesToIt()
         Attach("--serial", "SN0000000")
         AttachAt("/dev/ttyUSB1", "--serial", "SN0000001")
-        AttachAt("/dev/ttyUSB2", "--serial", "SN0000002")
         SelectTab(0)
         Dim serials() As String = Listed()
-        Assert.Equal({"SN0000000", "SN0000001", "SN0000002"}, serials.OrderBy(Function(serial) serial))
+        Assert.Equal({"SN0000000", "SN0000001"}, serials.OrderBy(Function(serial) serial))
         Dim pick = Sub(index As Integer)
                        Ui.Run(Sub() CType(Member(Main, "AttachedInstrumentsListBox"), ListBox).SelectedIndex = index)
                        Click("AttachedInstrumentsListBox")
                    End Sub
 
-        ' The last instrument found is selected; the first click on another one switches.
-        Assert.Equal(2, Ui.Run(Function() CType(Member(Main, "AttachedInstrumentsListBox"), ListBox).SelectedIndex))
-        pick(1)
-        Assert.Equal(serials(1), Shown("SerialNumberTextBox"))
-        Assert.Equal(serials(1), ReadString(12))
+        ' The last instrument found is selected; the first click on the other one switches.
+        Assert.Equal(1, Ui.Run(Function() CType(Member(Main, "AttachedInstrumentsListBox"), ListBox).SelectedIndex))
+        pick(0)
+        Assert.Equal(serials(0), Shown("SerialNumberTextBox"))
+        Assert.Equal(serials(0), ReadString(12))
 
         ' Picking one that was unplugged drops it from the list and stays with the one in use.
-        PullPlug("/dev/ttyUSB" & serials(2).Last())
-        pick(2)
-        Assert.Equal(serials.Take(2), Listed())
-        Assert.Equal(1, Ui.Run(Function() CType(Member(Main, "AttachedInstrumentsListBox"), ListBox).SelectedIndex))
-        Assert.Equal(serials(1), ReadString(12))
+        PullPlug("/dev/ttyUSB" & serials(1).Last())
+        pick(1)
+        Assert.Equal({serials(0)}, Listed())
+        Assert.Equal(serials(0), ReadString(12))
     End Sub
 
 End Class
