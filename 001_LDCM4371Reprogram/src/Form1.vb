@@ -186,7 +186,6 @@ Public Class Form1
     Private Function doTxMsg(ByVal txMsg As Byte(), ByRef rxMsg As Byte(), ByVal rxLength As Integer, ByVal chkTimeout As Boolean) As Boolean
         Dim retCRC As Byte() = New Byte(1) {}
         Dim numBytesRead As Integer
-        Dim retry As Integer = 0
 
         retCRC = calcCRC(txMsg, txMsg(0) - 2)
         txMsg(txMsg(0) - 2) = retCRC(0)
@@ -330,7 +329,7 @@ Public Class Form1
         Dim calculatedCRC As Byte() = New Byte(1) {}
         Dim pgmCRC As Byte() = New Byte(1) {}
         Dim byteArray As Byte()
-        Dim ASCII As System.Text.Encoding = System.Text.Encoding.Unicode
+        Dim uniEncoder As System.Text.Encoding = System.Text.Encoding.Unicode
         Dim byteList As String()
         Dim byteRcrd As Integer
 
@@ -350,7 +349,7 @@ Public Class Form1
                 ' (Encoding.Unicode) form of all record text, joined without line breaks, plus the
                 ' closing "q". Any change to encoding, joining or length stops existing image
                 ' files from validating.
-                byteArray = ASCII.GetBytes(crcCompare)
+                byteArray = uniEncoder.GetBytes(crcCompare)
                 calculatedCRC = calcCRC(byteArray, crcCompare.Length)
                 ' The end record must be exactly 7 characters, with the two checksum bytes as hex
                 ' at positions 2-3 and 5-6. Any other length fails validation.
@@ -371,7 +370,7 @@ Public Class Form1
                 Exit Do
             End If
 
-            If String.Compare(inputRecord.Substring(0, 1), "@") = &H0 Then
+            If String.Compare(inputRecord.Substring(0, 1), "@") = 0 Then
                 If Not (inputRecord.Length = 5) Then
                     errorCondition("Invalid File Format Detected (Address Size)")
                     Exit Do
@@ -481,13 +480,12 @@ Public Class Form1
 
     Private Function chkExternalPwr() As Boolean
         Dim msgLength As Byte = 4
-        Dim rxLength As Byte
 
         Dim txMsg As Byte() = New Byte(msgLength - 1) {}
         Dim rxMsg As Byte() = New Byte(msgLength + 1) {}
 
         txMsg(0) = msgLength
-        txMsg(1) = TRANSMIT_BLOCK
+        txMsg(1) = 18
         txMsg(2) = 0
         txMsg(3) = 0
         If doTxMsg(txMsg, rxMsg, 5, False) Then
@@ -502,7 +500,6 @@ Public Class Form1
 
     Private Sub readOldVersion()
         Dim msgLength As Byte = 4
-        Dim rxLength As Byte
         Dim oldVersion As String
         Dim txMsg As Byte() = New Byte(msgLength - 1) {}
         Dim rxMsg As Byte() = New Byte(msgLength + 5) {}
@@ -544,10 +541,9 @@ Public Class Form1
     Private Function sendReprogramMsg() As Boolean
         Dim txMsg As Byte() = New Byte(11) {}
         Dim rxMsg As Byte() = New Byte(35) {}
-        Dim retry As Integer
 
         txMsg(0) = 12
-        txMsg(1) = ERASE_CHECK
+        txMsg(1) = &H1C
         txMsg(2) = &H6E
         txMsg(3) = &H86
         txMsg(4) = &H1B
@@ -559,13 +555,13 @@ Public Class Form1
         txMsg(10) = &H0
         txMsg(11) = &H0
 
-        If doTxMsg(txMsg, rxMsg, &H5, True) Then
+        If doTxMsg(txMsg, rxMsg, 5, True) Then
             If rxMsg(2) = ACK Then
                 ' The buffer is reused as a 4-byte frame so only command 0x24 and its CRC are
                 ' sent. The 36-byte reply is 2 header bytes, 32 password bytes and the CRC.
-                txMsg(0) = &H4
+                txMsg(0) = 4
                 txMsg(1) = &H24
-                If doTxMsg(txMsg, rxMsg, &H24, True) Then
+                If doTxMsg(txMsg, rxMsg, 36, True) Then
                     For i As Integer = 0 To 31
                         password(i) = rxMsg(2 + i)
                     Next
@@ -586,7 +582,6 @@ Public Class Form1
         Dim address As Integer = 0
         Dim byteCnt As Integer = 0
         Dim writeBufferData As Byte() = New Byte(MAX_BUFFER_SIZE) {}
-        Dim pgmCntr As Integer
 
         calcTotalBuffers()
 
@@ -625,7 +620,7 @@ Public Class Form1
 
         For buffCntr As Integer = 0 To totalBlocks - 1
             If pgmData(buffCntr).byteCnt > MAX_BUFFER_SIZE Then
-                numBuffers = numBuffers + Math.Ceiling(pgmData(buffCntr).byteCnt / 250)
+                numBuffers = numBuffers + Math.Ceiling(pgmData(buffCntr).byteCnt / MAX_BUFFER_SIZE)
             Else
                 numBuffers = numBuffers + 1
             End If
@@ -708,10 +703,10 @@ Public Class Form1
     End Sub
 
     Private Function verifyBSLVersion() As Boolean
-        Dim bcdInstrumentType As String
-        Dim bcdBSLVersion As String
+        Dim bslDeviceID As String
+        Dim bslVersion As String
         Dim rxMsg As Byte() = New Byte(1) {}
-        Dim byteArray As Byte() = New Byte(259) {}
+        Dim verInfo As Byte() = New Byte(MAX_FRAME_SIZE) {}
 
         ResponseTextBox.Text = "Transmit Verify BSL Version"
         Me.Refresh()
@@ -720,17 +715,17 @@ Public Class Form1
         ' matches for bytes without a leading zero nibble.
         If bslTxRx(BSL_VERSION, 0, 0, 0, rxMsg) Then
             Try
-                Dim bytesRead As Integer = mySerialPort.Read(byteArray, 0, &H16)
-                Do While bytesRead < &H16
-                    bytesRead += mySerialPort.Read(byteArray, bytesRead, &H16 - bytesRead)
+                Dim bytesRead As Integer = mySerialPort.Read(verInfo, 0, 22)
+                Do While bytesRead < 22
+                    bytesRead += mySerialPort.Read(verInfo, bytesRead, 22 - bytesRead)
                 Loop
-                If (bytesRead = &H16) Then
-                    bcdInstrumentType = Hex(byteArray(4)) & Hex(byteArray(5))
-                    bcdBSLVersion = Hex(byteArray(14)) & "." & Hex(byteArray(15))
-                    BSLVTextBox.Text = bcdBSLVersion
-                    ResponseTextBox.Text = "Boot Loader Version = " & bcdBSLVersion
+                If (bytesRead = 22) Then
+                    bslDeviceID = Hex(verInfo(4)) & Hex(verInfo(5))
+                    bslVersion = Hex(verInfo(14)) & "." & Hex(verInfo(15))
+                    BSLVTextBox.Text = bslVersion
+                    ResponseTextBox.Text = "Boot Loader Version = " & bslVersion
                     Me.Refresh()
-                    If String.Compare(bcdInstrumentType, "F169") Then
+                    If String.Compare(bslDeviceID, "F169") Then
                         errorCondition("Error - Invalid Microcontroller Detected")
                         Return False
                     End If
@@ -829,7 +824,6 @@ Public Class Form1
                 ByVal address As UInt16, ByVal payload As Byte()) As Boolean
         Dim txFrame As Byte() = New Byte(MAX_FRAME_SIZE) {}
         Dim txChkSum As UInt16
-        Dim cntr As Integer
 
         txFrame(0) = SYNC_CHAR
         txFrame(1) = command
