@@ -46,30 +46,22 @@ Public Class Form1
     Const ACK As Byte = &H6
 
     ''' <summary>
-    ''' Also used as a 250 ms delay in bslReset and configBSLCommunications. Being even, it keeps
-    ''' every full chunk even, so only a block's last chunk can need padding.
+    ''' Being even, it keeps every full chunk even, so only a block's last chunk can need padding.
     ''' </summary>
     Const MAX_BUFFER_SIZE As Integer = 250
     ''' <summary>
     ''' txFrame has 260 slots: 8 header bytes, up to 250 payload bytes and 2 checksum bytes.
     ''' </summary>
-    Const MAX_FRAME_SIZE As Integer = 259
+    Const MAX_FRAME_SIZE As Integer = MAX_BUFFER_SIZE + 9
 
     Const TX_PASSWORD As Integer = &H10
     Const TRANSMIT_BLOCK As Integer = &H12
-    ''' <summary>
-    ''' Also used as the 20 ms delay in toggleResetPin and toggleTestPin.
-    ''' </summary>
     Const RECEIVE_BLOCK As Integer = &H14
     Const ERASE_MEMORY As Integer = &H16
     Const MASS_ERASE As Integer = &H18
     Const LOAD_PC As Integer = &H1A
     Const ERASE_CHECK As Integer = &H1C
     Const BSL_VERSION As Integer = &H1E
-    ''' <summary>
-    ''' Also used as the 32-byte password length and, minus BSL_VERSION, as the value 2 in
-    ''' configBSLCommunications.
-    ''' </summary>
     Const BSL_BAUDRATE As Integer = &H20
 
 
@@ -426,11 +418,11 @@ Public Class Form1
                 ' The terminator CRC covers every preceding line concatenated with no separators,
                 ' plus "q", but not the terminator's own hex digits.
                 checkSum = checkSum + "q"
-                Dim matrixBinary() As Byte = uniEncoder.GetBytes(checkSum)
+                Dim checkSumBytes() As Byte = uniEncoder.GetBytes(checkSum)
                 ' Only the first checkSum.Length bytes of the UTF-16 encoding, half of its bytes,
                 ' go into the CRC. Image files carry checksums computed this way, so changing the
                 ' encoding or the length changes what every file must contain.
-                crc = calcCRC(matrixBinary, checkSum.Length)
+                crc = calcCRC(checkSumBytes, checkSum.Length)
 
                 ' The terminator must be exactly 7 characters, with the expected CRC bytes in hex
                 ' at positions 2–3 and 5–6.
@@ -598,7 +590,7 @@ Public Class Form1
         Dim rx(5) As Byte
 
         tx(0) = 4
-        tx(1) = TRANSMIT_BLOCK
+        tx(1) = 18
         tx(2) = 0
         tx(3) = 0
 
@@ -626,9 +618,8 @@ Public Class Form1
         tx(3) = 0
 
         If ProductComboBox.SelectedIndex = 2 Then
-            ' TRANSMIT_BLOCK - 14 evaluates to 4, the command for product index 2; other products
-            ' use 13.
-            tx(1) = TRANSMIT_BLOCK - 14
+            ' Product index 2 uses command 4; other products use 13.
+            tx(1) = 4
         End If
 
         If doTxMsg(tx, rx, 9, False) Then
@@ -784,7 +775,7 @@ Public Class Form1
         End If
 
         ' Only the low 16 bits of the address are sent.
-        If bslTxRx(TRANSMIT_BLOCK, CType(dataLength, Byte), 0, CType(address And &HFFFF, UInt16), payload) Then
+        If bslTxRx(TRANSMIT_BLOCK, dataLength, 0, address And &HFFFF, payload) Then
 
             ResponseTextBox.Text = "Code Block Write Passed @ " + CStr(address)
             ReprogramProgressBar.Value = ReprogramProgressBar.Value + 1
@@ -816,13 +807,13 @@ Public Class Form1
         Me.Refresh()
         toggleTestPin(True)
         toggleResetPin(False)
-        Thread.Sleep(MAX_BUFFER_SIZE)
+        Thread.Sleep(250)
         toggleTestPin(False)
         toggleTestPin(True)
         toggleTestPin(False)
         toggleResetPin(True)
         toggleTestPin(True)
-        Thread.Sleep(MAX_BUFFER_SIZE)
+        Thread.Sleep(250)
         mySerialPort.DiscardOutBuffer()
         mySerialPort.DiscardInBuffer()
 
@@ -839,13 +830,12 @@ Public Class Form1
         mySerialPort.Parity = Parity.Even
         mySerialPort.BaudRate = 9600
 
-        ' BSL_BAUDRATE - BSL_VERSION evaluates to 2 and goes into frame bytes 6–7. If the command
-        ' is not acknowledged, the port stays at 9600 baud.
-        If bslTxRx(BSL_BAUDRATE, 0, BSL_BAUDRATE - BSL_VERSION, &H87E0, rxMsg) Then
+        ' The value 2 goes into frame bytes 6–7. If the command is not acknowledged, the port
+        ' stays at 9600 baud.
+        If bslTxRx(BSL_BAUDRATE, 0, 2, &H87E0, rxMsg) Then
 
-            ' Waits 250 ms, reusing MAX_BUFFER_SIZE as milliseconds, before changing the port
-            ' speed.
-            Thread.Sleep(MAX_BUFFER_SIZE)
+            ' Waits 250 ms before changing the port speed.
+            Thread.Sleep(250)
             mySerialPort.BaudRate = 38400
 
         End If
@@ -857,7 +847,7 @@ Public Class Form1
     ''' </summary>
     Private Sub toggleResetPin(ByVal pinState As Boolean)
         mySerialPort.DtrEnable = Not (pinState)
-        Thread.Sleep(RECEIVE_BLOCK)
+        Thread.Sleep(20)
     End Sub
 
     ''' <summary>
@@ -865,7 +855,7 @@ Public Class Form1
     ''' </summary>
     Private Sub toggleTestPin(ByVal pinState As Boolean)
         mySerialPort.RtsEnable = Not (pinState)
-        Thread.Sleep(RECEIVE_BLOCK)
+        Thread.Sleep(20)
     End Sub
 
     Private Function verifyBSLVersion() As Boolean
@@ -941,9 +931,8 @@ Public Class Form1
     Private Function writeBSLPassword() As Boolean
 
 
-        ' BSL_BAUDRATE is &H20, used here as the payload length 32, which matches password bytes
-        ' 0–31.
-        If bslTxRx(TX_PASSWORD, BSL_BAUDRATE, 0, 0, password) Then
+        ' The payload length &H20 (32) matches password bytes 0–31.
+        If bslTxRx(TX_PASSWORD, &H20, 0, 0, password) Then
 
             ResponseTextBox.Text = "Password Verification Passed"
             Me.Refresh()
@@ -1065,7 +1054,7 @@ Public Class Form1
             If command = BSL_VERSION Then
                 Return True
             Else
-                If bslChkAck() = CType(BSL_ACK, Byte) Then Return True
+                If bslChkAck() = BSL_ACK Then Return True
             End If
 
         End If
@@ -1113,7 +1102,7 @@ Public Class Form1
         mySerialPort.DiscardInBuffer()
         mySerialPort.Write(rawData, 0, 1)
 
-        If bslChkAck() = CType(BSL_ACK, Byte) Then
+        If bslChkAck() = BSL_ACK Then
             Return True
         Else
             errorCondition("Error - BSL Synchronization Failed")
