@@ -21,10 +21,9 @@ Partial Public Class MainForm
     Private measurementsActive As Boolean = False
     Private portIdentifier(128) As portInfo
     ''' <summary>
-    ''' VB declares the upper bound, so this holds QUERY_CATHODE_TYPE entries, indices 0 to 53, and
-    ''' changing the constant resizes the table.
+    ''' VB declares the upper bound, so this holds 54 entries, indices 0 to 53.
     ''' </summary>
-    Private errorCodes(QUERY_CATHODE_TYPE - 1) As errorInfo
+    Private errorCodes(53) As errorInfo
     ''' <summary>
     ''' 256 entries, indices 0 to 255, one for every possible byte value.
     ''' </summary>
@@ -32,7 +31,7 @@ Partial Public Class MainForm
     Private instrumentAttached As Boolean = False
     Private instrumentCount As Integer = 0
     Private selectedInstrument As Integer = 0
-    Private instrumentList As Integer = 0
+    Private instrumentList As Integer = listType.SerialNum
     Public logList(10) As Boolean
     Public logadc As Boolean = False
 

@@ -255,7 +255,7 @@ Partial Class MainForm
         Me.GroupBox20.Location = New System.Drawing.Point(63, 197)
         Me.GroupBox20.Name = "GroupBox20"
         Me.GroupBox20.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.GroupBox20.Size = New System.Drawing.Size(212, QUERY_LASER_I_ADC)
+        Me.GroupBox20.Size = New System.Drawing.Size(212, 87)
         Me.GroupBox20.TabIndex = 25
         Me.GroupBox20.TabStop = False
         Me.GroupBox20.Text = "Gain Setpoint"
@@ -319,7 +319,7 @@ Partial Class MainForm
         Me.GroupBox27.Location = New System.Drawing.Point(568, 12)
         Me.GroupBox27.Name = "GroupBox27"
         Me.GroupBox27.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.GroupBox27.Size = New System.Drawing.Size(QUERY_TEC_I_ADC, QUERY_MONITOR_RESPONSIVITY)
+        Me.GroupBox27.Size = New System.Drawing.Size(136, 86)
         Me.GroupBox27.TabIndex = 30
         Me.GroupBox27.TabStop = False
         Me.GroupBox27.Text = "TEC Output OFF Limits"
@@ -329,7 +329,7 @@ Partial Class MainForm
         Me.CheckBox19.AutoSize = True
         Me.CheckBox19.Location = New System.Drawing.Point(9, 65)
         Me.CheckBox19.Name = "CheckBox19"
-        Me.CheckBox19.Size = New System.Drawing.Size(QUERY_MONITOR_RESPONSIVITY, 17)
+        Me.CheckBox19.Size = New System.Drawing.Size(86, 17)
         Me.CheckBox19.TabIndex = 2
         Me.CheckBox19.Text = "Voltage Limit"
         Me.CheckBox19.UseVisualStyleBackColor = True
@@ -397,7 +397,7 @@ Partial Class MainForm
         Me.GroupBox29.Location = New System.Drawing.Point(315, 197)
         Me.GroupBox29.Name = "GroupBox29"
         Me.GroupBox29.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.GroupBox29.Size = New System.Drawing.Size(212, SET_MONITOR_RESPONSIVITY)
+        Me.GroupBox29.Size = New System.Drawing.Size(212, 85)
         Me.GroupBox29.TabIndex = 27
         Me.GroupBox29.TabStop = False
         Me.GroupBox29.Text = "TEC Voltage Limit"
@@ -444,7 +444,7 @@ Partial Class MainForm
         Me.GroupBox30.Location = New System.Drawing.Point(315, 104)
         Me.GroupBox30.Name = "GroupBox30"
         Me.GroupBox30.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.GroupBox30.Size = New System.Drawing.Size(212, QUERY_LASER_I_ADC)
+        Me.GroupBox30.Size = New System.Drawing.Size(212, 87)
         Me.GroupBox30.TabIndex = 26
         Me.GroupBox30.TabStop = False
         Me.GroupBox30.Text = "TEC Current Limit"
@@ -491,7 +491,7 @@ Partial Class MainForm
         Me.GroupBox31.Location = New System.Drawing.Point(315, 9)
         Me.GroupBox31.Name = "GroupBox31"
         Me.GroupBox31.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.GroupBox31.Size = New System.Drawing.Size(212, QUERY_LASER_P_ADC)
+        Me.GroupBox31.Size = New System.Drawing.Size(212, 89)
         Me.GroupBox31.TabIndex = 24
         Me.GroupBox31.TabStop = False
         Me.GroupBox31.Text = "TEC Temperature Limit"
@@ -538,7 +538,7 @@ Partial Class MainForm
         Me.GroupBox32.Location = New System.Drawing.Point(63, 104)
         Me.GroupBox32.Name = "GroupBox32"
         Me.GroupBox32.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.GroupBox32.Size = New System.Drawing.Size(212, QUERY_LASER_I_ADC)
+        Me.GroupBox32.Size = New System.Drawing.Size(212, 87)
         Me.GroupBox32.TabIndex = 23
         Me.GroupBox32.TabStop = False
         Me.GroupBox32.Text = "TEC Current Setpoint"
@@ -585,7 +585,7 @@ Partial Class MainForm
         Me.GroupBox33.Location = New System.Drawing.Point(63, 9)
         Me.GroupBox33.Name = "GroupBox33"
         Me.GroupBox33.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.GroupBox33.Size = New System.Drawing.Size(212, QUERY_LASER_P_ADC)
+        Me.GroupBox33.Size = New System.Drawing.Size(212, 89)
         Me.GroupBox33.TabIndex = 22
         Me.GroupBox33.TabStop = False
         Me.GroupBox33.Text = "TEC Temperature Setpoint"
@@ -955,7 +955,7 @@ Partial Class MainForm
         Me.CheckBox2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(60, Byte), Integer), CType(CType(60, Byte), Integer), CType(CType(60, Byte), Integer))
         Me.CheckBox2.Location = New System.Drawing.Point(16, 34)
         Me.CheckBox2.Name = "CheckBox2"
-        Me.CheckBox2.Size = New System.Drawing.Size(QUERY_MONITOR_RESPONSIVITY, 17)
+        Me.CheckBox2.Size = New System.Drawing.Size(86, 17)
         Me.CheckBox2.TabIndex = 3
         Me.CheckBox2.Text = "Voltage Limit"
         Me.CheckBox2.UseVisualStyleBackColor = True

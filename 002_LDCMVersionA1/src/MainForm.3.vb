@@ -582,7 +582,7 @@ Partial Public Class MainForm
         Me.LdcmTabControl.Location = New System.Drawing.Point(0, 24)
         Me.LdcmTabControl.Name = "LdcmTabControl"
         Me.LdcmTabControl.RightToLeft = System.Windows.Forms.RightToLeft.Yes
-        Me.LdcmTabControl.SelectedIndex = 0
+        Me.LdcmTabControl.SelectedIndex = tabMenu.General
         Me.LdcmTabControl.Size = New System.Drawing.Size(743, 541)
         Me.LdcmTabControl.TabIndex = 1
         '
@@ -817,7 +817,7 @@ Partial Public Class MainForm
         Me.PwrSourceTextBox.Location = New System.Drawing.Point(124, 94)
         Me.PwrSourceTextBox.Name = "PwrSourceTextBox"
         Me.PwrSourceTextBox.ReadOnly = True
-        Me.PwrSourceTextBox.Size = New System.Drawing.Size(QUERY_MONITOR_RESPONSIVITY, 20)
+        Me.PwrSourceTextBox.Size = New System.Drawing.Size(86, 20)
         Me.PwrSourceTextBox.TabIndex = 6
         '
         'Label27
@@ -861,7 +861,7 @@ Partial Public Class MainForm
         Me.SerialNumberTextBox.Location = New System.Drawing.Point(125, 18)
         Me.SerialNumberTextBox.Name = "SerialNumberTextBox"
         Me.SerialNumberTextBox.ReadOnly = True
-        Me.SerialNumberTextBox.Size = New System.Drawing.Size(QUERY_MONITOR_RESPONSIVITY, 20)
+        Me.SerialNumberTextBox.Size = New System.Drawing.Size(86, 20)
         Me.SerialNumberTextBox.TabIndex = 1
         '
         'HardwareVersionTextBox
@@ -872,7 +872,7 @@ Partial Public Class MainForm
         Me.HardwareVersionTextBox.Location = New System.Drawing.Point(125, 68)
         Me.HardwareVersionTextBox.Name = "HardwareVersionTextBox"
         Me.HardwareVersionTextBox.ReadOnly = True
-        Me.HardwareVersionTextBox.Size = New System.Drawing.Size(QUERY_MONITOR_RESPONSIVITY, 20)
+        Me.HardwareVersionTextBox.Size = New System.Drawing.Size(86, 20)
         Me.HardwareVersionTextBox.TabIndex = 3
         '
         'SerialNumberLabel
@@ -913,7 +913,7 @@ Partial Public Class MainForm
         Me.FirmwareVersionTextBox.Location = New System.Drawing.Point(125, 43)
         Me.FirmwareVersionTextBox.Name = "FirmwareVersionTextBox"
         Me.FirmwareVersionTextBox.ReadOnly = True
-        Me.FirmwareVersionTextBox.Size = New System.Drawing.Size(QUERY_MONITOR_RESPONSIVITY, 20)
+        Me.FirmwareVersionTextBox.Size = New System.Drawing.Size(86, 20)
         Me.FirmwareVersionTextBox.TabIndex = 2
         '
         'SystemOperationalStatesGroupBox

@@ -22,7 +22,7 @@ Partial Class MainForm
         Me.CheckBox4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(100, Byte), Integer), CType(CType(100, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.CheckBox4.Location = New System.Drawing.Point(16, 25)
         Me.CheckBox4.Name = "CheckBox4"
-        Me.CheckBox4.Size = New System.Drawing.Size(QUERY_LASER_P_ADC, 17)
+        Me.CheckBox4.Size = New System.Drawing.Size(89, 17)
         Me.CheckBox4.TabIndex = 1
         Me.CheckBox4.Text = "TEC Auto On"
         Me.CheckBox4.UseVisualStyleBackColor = True

@@ -97,22 +97,22 @@ Partial Public Class MainForm
         If laserOn Then
             userInputResult = MsgBox("Turn OFF Laser Outputs?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, WARNING_TITLE)
             If userInputResult = MsgBoxResult.Yes Then
-                updateLaserState(0) 'turn off laser etc
-                updateTECState(0)
-                updateCaseState(0)
+                updateLaserState(OutputState.TurnOff) 'turn off laser etc
+                updateTECState(OutputState.TurnOff)
+                updateCaseState(OutputState.TurnOff)
             End If
 
         ElseIf tecOn Then
             userInputResult = MsgBox("Turn OFF TEC Outputs?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, WARNING_TITLE)
             If userInputResult = MsgBoxResult.Yes Then
-                updateTECState(0)  'turn off temp controller etc
-                updateCaseState(0)
+                updateTECState(OutputState.TurnOff)  'turn off temp controller etc
+                updateCaseState(OutputState.TurnOff)
             End If
 
         ElseIf caseTecOn Then
             userInputResult = MsgBox("Turn OFF Case TEC Output?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, WARNING_TITLE)
             If userInputResult = MsgBoxResult.Yes Then
-                updateCaseState(0)  'turn off case tec etc
+                updateCaseState(OutputState.TurnOff)  'turn off case tec etc
             End If
         End If
 

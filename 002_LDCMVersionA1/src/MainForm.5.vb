@@ -16,71 +16,71 @@ Partial Public Class MainForm
     Private Sub initSettings()
         ' In every entry, the decimal places in NumericFormat match the digits of minScaler: N3
         ' goes with 0.001, N2 with 0.01 and N1 with 0.1.
-        settings(0).maxVal = 250
-        settings(0).minVal = 0
-        settings(0).maxScaler = 100
-        settings(0).minScaler = 0.001
-        settings(0).NumericFormat = "N3"
+        settings(settingType.LaserI).maxVal = 250
+        settings(settingType.LaserI).minVal = 0
+        settings(settingType.LaserI).maxScaler = 100
+        settings(settingType.LaserI).minScaler = 0.001
+        settings(settingType.LaserI).NumericFormat = "N3"
 
-        settings(1).maxVal = 100
-        settings(1).minVal = 0
-        settings(1).maxScaler = 100
-        settings(1).minScaler = 0.001
-        settings(1).NumericFormat = "N3"
+        settings(settingType.LaserP).maxVal = 100
+        settings(settingType.LaserP).minVal = 0
+        settings(settingType.LaserP).maxScaler = 100
+        settings(settingType.LaserP).minScaler = 0.001
+        settings(settingType.LaserP).NumericFormat = "N3"
 
-        settings(2).maxVal = 2.5
-        settings(2).minVal = 0
-        settings(2).maxScaler = 1
-        settings(2).minScaler = 0.01
-        settings(2).NumericFormat = "N2"
+        settings(settingType.LaserV).maxVal = 2.5
+        settings(settingType.LaserV).minVal = 0
+        settings(settingType.LaserV).maxScaler = 1
+        settings(settingType.LaserV).minScaler = 0.01
+        settings(settingType.LaserV).NumericFormat = "N2"
 
-        settings(3).maxVal = 500
-        settings(3).minVal = 2.5
-        settings(3).maxScaler = 100
-        settings(3).minScaler = 0.001
-        settings(3).NumericFormat = "N3"
+        settings(settingType.MDResp).maxVal = 500
+        settings(settingType.MDResp).minVal = 2.5
+        settings(settingType.MDResp).maxScaler = 100
+        settings(settingType.MDResp).minScaler = 0.001
+        settings(settingType.MDResp).NumericFormat = "N3"
 
-        settings(6).maxVal = 100
-        settings(6).minVal = 0
-        settings(6).maxScaler = 10
-        settings(6).minScaler = 0.001
-        settings(6).NumericFormat = "N3"
+        settings(settingType.LModPercent).maxVal = 100
+        settings(settingType.LModPercent).minVal = 0
+        settings(settingType.LModPercent).maxScaler = 10
+        settings(settingType.LModPercent).minScaler = 0.001
+        settings(settingType.LModPercent).NumericFormat = "N3"
 
-        settings(4).maxVal = 250
-        settings(4).minVal = 0
-        settings(4).maxScaler = 100
-        settings(4).minScaler = 0.001
-        settings(4).NumericFormat = "N3"
+        settings(settingType.LModI).maxVal = 250
+        settings(settingType.LModI).minVal = 0
+        settings(settingType.LModI).maxScaler = 100
+        settings(settingType.LModI).minScaler = 0.001
+        settings(settingType.LModI).NumericFormat = "N3"
 
-        settings(5).maxVal = 10
-        settings(5).minVal = 0
-        settings(5).maxScaler = 10
-        settings(5).minScaler = 0.01
-        settings(5).NumericFormat = "N2"
+        settings(settingType.LModV).maxVal = 10
+        settings(settingType.LModV).minVal = 0
+        settings(settingType.LModV).maxScaler = 10
+        settings(settingType.LModV).minScaler = 0.01
+        settings(settingType.LModV).NumericFormat = "N2"
 
-        settings(7).maxVal = 100
-        settings(7).minVal = -100
-        settings(7).maxScaler = 100
-        settings(7).minScaler = 0.01
-        settings(7).NumericFormat = "N2"
+        settings(settingType.TECT).maxVal = 100
+        settings(settingType.TECT).minVal = -100
+        settings(settingType.TECT).maxScaler = 100
+        settings(settingType.TECT).minScaler = 0.01
+        settings(settingType.TECT).NumericFormat = "N2"
 
-        settings(8).maxVal = 4.96
-        settings(8).minVal = 0
-        settings(8).maxScaler = 1
-        settings(8).minScaler = 0.01
-        settings(8).NumericFormat = "N2"
+        settings(settingType.TECV).maxVal = 4.96
+        settings(settingType.TECV).minVal = 0
+        settings(settingType.TECV).maxScaler = 1
+        settings(settingType.TECV).minScaler = 0.01
+        settings(settingType.TECV).NumericFormat = "N2"
 
-        settings(9).maxVal = 51
-        settings(9).minVal = 1
-        settings(9).maxScaler = 10
-        settings(9).minScaler = 0.1
-        settings(9).NumericFormat = "N1"
+        settings(settingType.TECGain).maxVal = 51
+        settings(settingType.TECGain).minVal = 1
+        settings(settingType.TECGain).maxScaler = 10
+        settings(settingType.TECGain).minScaler = 0.1
+        settings(settingType.TECGain).NumericFormat = "N1"
 
-        settings(10).maxVal = 100
-        settings(10).minVal = -100
-        settings(10).maxScaler = 100
-        settings(10).minScaler = 0.01
-        settings(10).NumericFormat = "N2"
+        settings(settingType.CaseT).maxVal = 100
+        settings(settingType.CaseT).minVal = -100
+        settings(settingType.CaseT).maxScaler = 100
+        settings(settingType.CaseT).minScaler = 0.01
+        settings(settingType.CaseT).NumericFormat = "N2"
     End Sub
     Private Sub initErrorCodes()
         ' The table order must stay within the 0 to 52 range that getErrorDescription searches.
@@ -168,10 +168,10 @@ Partial Public Class MainForm
         errorCodes(26).code = 52
         errorCodes(26).description = "User requested value greater than maximum allowed for parameter"
 
-        errorCodes(27).code = SET_CATHODE_TYPE
+        errorCodes(27).code = 53
         errorCodes(27).description = "User requested value less than minimum allowed for parameter"
 
-        errorCodes(28).code = QUERY_CATHODE_TYPE
+        errorCodes(28).code = 54
         errorCodes(28).description = "User sent case TEC command without case TEC option installed"
 
         errorCodes(29).code = 55
@@ -300,13 +300,13 @@ Partial Public Class MainForm
             ' instrumentList picks the list display: 0 is serial number, 1 is description, 2 is
             ' port. Any other value leaves no display button checked.
             Select Case instrumentList
-                Case 0
+                Case listType.SerialNum
                     SerialNumberRadioButton.Checked = True
                     SerialNumberRadioButton.Select()
-                Case 1
+                Case listType.Description
                     DescriptionRadioButton.Checked = True
                     DescriptionRadioButton.Select()
-                Case 2
+                Case listType.PortName
                     PortRadioButton.Checked = True
                     PortRadioButton.Select()
             End Select
@@ -350,7 +350,7 @@ Partial Public Class MainForm
         Dim bOK As Boolean = False
 
         txMsg(0) = 4 ' Message Size
-        txMsg(1) = 12 ' Header
+        txMsg(1) = QUERY_SERIAL_NUMBER ' Header
         txMsg(2) = 0
         txMsg(3) = 0
 
@@ -365,7 +365,7 @@ Partial Public Class MainForm
                     ' slot is not counted and gets overwritten by the next instrument found.
                     portIdentifier(instrumentCount).serialNumber = serialNumber
                     ' readString returns False on success.
-                    If readString(11, description) = False Then
+                    If readString(QUERY_DESCRIPTION, description) = False Then
                         portIdentifier(instrumentCount).description = description
                         portIdentifier(instrumentCount).portName = mySerialPort.PortName
                     Else
@@ -499,7 +499,7 @@ Partial Public Class MainForm
     Private Sub initMenuStripButtons()
         If instrumentAttached = True Then
             ' Read laser on flag
-            If readFlag(48, laserOn) = True Then Exit Sub
+            If readFlag(QUERY_LASER_STATE, laserOn) = True Then Exit Sub
             If laserOn = True Then
                 ' LoadAsync loads the picture without blocking the UI thread.
                 LaserButtonLedPictureBox.Load(directory & "/ButtonLEDGreen.jpg") ' Load LED green picture if laser is on
@@ -508,7 +508,7 @@ Partial Public Class MainForm
             End If
 
             ' Read TEC on flag 
-            If readFlag(107, tecOn) = True Then Exit Sub
+            If readFlag(QUERY_TEC_STATE, tecOn) = True Then Exit Sub
             If tecOn = True Then
                 TECButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg") ' Load LED green picture if tec is on
             Else
@@ -516,7 +516,7 @@ Partial Public Class MainForm
             End If
 
             ' Read case TEC on flag
-            If readFlag(205, caseTecOn) = True Then Exit Sub
+            If readFlag(QUERY_CASE_STATE, caseTecOn) = True Then Exit Sub
             If caseTecOn = True Then
                 CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg") ' Load LED green picture if case tec is on
             Else
@@ -663,7 +663,7 @@ Partial Public Class MainForm
         If txRxMsg(txMsg, rxMsg, True) = True Then
             ' A reply with 21 in byte 2 is treated as not-acknowledge. The same test is used by
             ' every send and read routine.
-            If (rxMsg(2) = 21) Then
+            If (rxMsg(2) = NAK) Then
                 MsgBox("Set DAC : Not Acknowledge Received", MsgBoxStyle.Exclamation, ERROR_TITLE)
             End If
         End If
@@ -685,7 +685,7 @@ Partial Public Class MainForm
         If txRxMsg(txMsg, rxMsg, True) = True Then
             ' A 5-byte reply with 21 in byte 2 is a not-acknowledge. Any other reply is taken as
             ' the value.
-            If rxMsg(0) = 5 And rxMsg(2) = 21 Then
+            If rxMsg(0) = 5 And rxMsg(2) = NAK Then
                 MsgBox("Read DAC : Not Acknowledge Received", MsgBoxStyle.Exclamation, ERROR_TITLE)
             Else
                 ' The value is little-endian: byte 3 is high and byte 2 is low. For example, &H34
@@ -709,7 +709,7 @@ Partial Public Class MainForm
         txMsg(3) = 0
 
         If txRxMsg(txMsg, rxMsg, True) = True Then
-            If (rxMsg(2) = 21) Then
+            If (rxMsg(2) = NAK) Then
                 MsgBox("Send Command : Not Acknowledge Received", MsgBoxStyle.Exclamation, ERROR_TITLE)
             End If
         End If
@@ -740,7 +740,7 @@ Partial Public Class MainForm
         End If
 
         If txRxMsg(txMsg, rxMsg, True) = True Then
-            If (rxMsg(2) = 21) Then
+            If (rxMsg(2) = NAK) Then
                 MsgBox("Set Flag : Not Acknowledge Received", MsgBoxStyle.Exclamation, ERROR_TITLE)
             End If
         End If
@@ -755,7 +755,7 @@ Partial Public Class MainForm
         txMsg(3) = 0
 
         If txRxMsg(txMsg, rxMsg, True) Then
-            If (rxMsg(2) = 21) Then
+            If (rxMsg(2) = NAK) Then
                 MsgBox("Read Flag : Not Acknowledge Received", MsgBoxStyle.Exclamation, ERROR_TITLE)
             Else
                 ' Any nonzero byte except 21 reads as on. A byte of 21 is always taken as
@@ -786,7 +786,7 @@ Partial Public Class MainForm
         Next
 
         If txRxMsg(txMsg, rxMsg, True) = True Then
-            If (rxMsg(2) = 21) Then
+            If (rxMsg(2) = NAK) Then
                 MsgBox("Set Description : Not Acknowledge Received", MsgBoxStyle.Exclamation, ERROR_TITLE)
             End If
         End If

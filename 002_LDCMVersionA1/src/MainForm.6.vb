@@ -21,12 +21,12 @@ Partial Public Class MainForm
         ' first tick.
         If instrumentAttached Then
 
-            If flashButtons(0) Then
+            If flashButtons(flashButtonType.laserOn) Then
 
                 ' flash laser button LED
                 laserGoingOnCounter += 1
 
-                ' ledGreenState is shared with the flashButtons(1) branch. Both flashes toggle the
+                ' ledGreenState is shared with the flashButtons(flashButtonType.laserError) branch. Both flashes toggle the
                 ' same Static phase on the same picture box.
                 If ledGreenState Then
                     LaserButtonLedPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
@@ -38,14 +38,14 @@ Partial Public Class MainForm
 
                 stop_timer = False
 
-                ' While flashButtons(0) is set, this exit returns before the other buttons are
+                ' While flashButtons(flashButtonType.laserOn) is set, this exit returns before the other buttons are
                 ' serviced and before the stop check. The timer therefore keeps running and only
                 ' the laser LED flashes.
                 Exit Sub
 
             End If
             
-            If flashButtons(1) Then
+            If flashButtons(flashButtonType.laserError) Then
                 
                 ' flash laser button LED
                 If ledGreenState Then
@@ -58,7 +58,7 @@ Partial Public Class MainForm
                 stop_timer = False
             End If
 
-            If flashButtons(2) Then
+            If flashButtons(flashButtonType.TECError) Then
                 
                 ' flash the tec button LED
                 If ledRedState1 Then
@@ -71,7 +71,7 @@ Partial Public Class MainForm
                 stop_timer = False
             End If
 
-            If flashButtons(3) Then
+            If flashButtons(flashButtonType.CaseError) Then
                 
                 ' flash the case tec button LED
                 If ledRedState2 Then
@@ -118,11 +118,11 @@ Partial Public Class MainForm
         ' It is re-enabled only at the end of this routine. Any early exit leaves polling stopped
         ' until the timer is enabled again, for example by a refresh rate change.
         measureTimer.Enabled = False
-        If readFlag(18, usbPowerSource) Then
+        If readFlag(QUERY_POWER_SOURCE, usbPowerSource) Then
             measurementsActive = False
             Exit Sub
         End If
-        If LdcmTabControl.SelectedIndex = 0 Then
+        If LdcmTabControl.SelectedIndex = tabMenu.General Then
             If usbPowerSource Then
                 PwrSourceTextBox.Text = "USB"
                 InstrumentTempTextBox.TextAlign = HorizontalAlignment.Center
@@ -135,7 +135,7 @@ Partial Public Class MainForm
                 
                 ' readFloat returns True on failure, so polling stops and the timer stays
                 ' disabled.
-                If readFloat(17, instrumentTemp, 1) Then
+                If readFloat(QUERY_INSTRUMENT_TEMP, instrumentTemp, 1) Then
                     measurementsActive = False
                     Exit Sub
                 End If
@@ -161,7 +161,7 @@ Partial Public Class MainForm
 
                 ' get instrument temperature
                 ' only if it was not already read for the system setup menu above
-                If isExternalPwr AndAlso readFloat(17, instrumentTemp, 1) Then
+                If isExternalPwr AndAlso readFloat(QUERY_INSTRUMENT_TEMP, instrumentTemp, 1) Then
                     measurementsActive = False
                     Exit Sub
                 End If
@@ -280,17 +280,17 @@ Partial Public Class MainForm
         Dim bytesReceived(5) As Byte
         ' The command is 4 bytes: the size, the clear errors header 20, and two zero data bytes.
         bytesToSend(0) = 4
-        bytesToSend(1) = 20
+        bytesToSend(1) = CLEAR_ERRORS
         bytesToSend(2) = 0
         bytesToSend(3) = 0
         If txRxMsg(bytesToSend, bytesReceived, True) Then
             ' Byte 2 of the reply is 21 for not-acknowledge and 6 for acknowledge. Any other value
             ' changes nothing on screen.
-            If bytesReceived(2) = 21 Then
+            If bytesReceived(2) = NAK Then
                 MsgBox("Clear Errors : Not Acknowledge Received", MsgBoxStyle.Exclamation, ERROR_TITLE)
                 
             Else
-                If bytesReceived(2) = 6 Then
+                If bytesReceived(2) = ACK Then
                     ErrorsTextBox.Text = vbCrLf & "               --- Instrument Errors Cleared ---"
                 End If
             End If
@@ -404,7 +404,7 @@ Partial Public Class MainForm
             ' know that acknowledge byte is received
             ' know that byte 0-1 is header and 2 is ACK or NACK
 
-            If bytesReceived(2) = 21 Then
+            If bytesReceived(2) = NAK Then
                 MsgBox("Set Float : Not Acknowledge Received", MsgBoxStyle.Exclamation, ERROR_TITLE)
                 Exit Sub
             End If
@@ -458,13 +458,13 @@ Partial Public Class MainForm
         Select Case LdcmTabControl.SelectedIndex
             ' The tab indexes are 0 for system setup, 1 for laser and TEC details, and 2 for the
             ' general menu.
-            Case 0
+            Case tabMenu.General
                 ' update the screen
                 updateSystemSetupMenu()
-            Case 2
+            Case tabMenu.Operation
                 ' update the screen
                 updateGeneralMenu()
-            Case 1
+            Case tabMenu.Configure
                 ' update the screen
                 updateLaserDetailsMenu()
                 ' Tab 1 holds both laser and TEC details, so both are read on selection.
@@ -505,43 +505,43 @@ Partial Public Class MainForm
 
             ' These use the same headers and decimal places as the details menus, so both views
             ' show identical setpoints.
-            If readFloat(66, laserI, 3) Then
+            If readFloat(QUERY_LASER_SET_I, laserI, 3) Then
                 Exit Sub
             End If
 
-            If readFloat(80, laserP, 3) Then
+            If readFloat(QUERY_LASER_SET_P, laserP, 3) Then
                 Exit Sub
             End If
 
-            If readFloat(76, laserIlimit, 3) Then
+            If readFloat(QUERY_LASER_I_LIMIT, laserIlimit, 3) Then
                 Exit Sub
             End If
 
-            If readFloat(84, laserPlimit, 3) Then
+            If readFloat(QUERY_LASER_P_LIMIT, laserPlimit, 3) Then
                 Exit Sub
             End If
 
-            If readFloat(78, laserVlimit, 2) Then
+            If readFloat(QUERY_LASER_V_LIMIT, laserVlimit, 2) Then
                 Exit Sub
             End If
 
-            If readFloat(117, tecT, 2) Then
+            If readFloat(QUERY_TEC_SET_T, tecT, 2) Then
                 Exit Sub
             End If
 
-            If readFloat(125, tecTlimit, 2) Then
+            If readFloat(QUERY_TEC_T_LIMIT, tecTlimit, 2) Then
                 Exit Sub
             End If
 
-            If readFloat(127, tecVlimit, 2) Then
+            If readFloat(QUERY_TEC_V_LIMIT, tecVlimit, 2) Then
                 Exit Sub
             End If
 
-            If readFloat(213, caseTecT, 2) Then
+            If readFloat(QUERY_CASE_SET_T, caseTecT, 2) Then
                 Exit Sub
             End If
 
-            If readFloat(217, caseTecTlimit, 2) Then
+            If readFloat(QUERY_CASE_T_LIMIT, caseTecTlimit, 2) Then
                 Exit Sub
             End If
 
@@ -695,12 +695,12 @@ Partial Public Class MainForm
         If instrumentAttached Then
 
             ' read laser current setpoint
-            If readFloat(66, laserI, 3) Then
+            If readFloat(QUERY_LASER_SET_I, laserI, 3) Then
                 Exit Sub
             End If
 
             ' read laser power setpoint
-            If readFloat(80, laserP, 3) Then
+            If readFloat(QUERY_LASER_SET_P, laserP, 3) Then
                 Exit Sub
             End If
 
@@ -710,12 +710,12 @@ Partial Public Class MainForm
             End If
 
             ' read laser modulation current setpoint
-            If readFloat(70, modulationI, 3) Then
+            If readFloat(QUERY_MODULATION_CURRENT, modulationI, 3) Then
                 Exit Sub
             End If
 
             ' read laser modulation attenuation setpoint
-            If readInteger(72, modAttenDac) Then
+            If readInteger(QUERY_MODULATION_ATTEN_DAC, modAttenDac) Then
                 Exit Sub
             End If
 
@@ -725,65 +725,65 @@ Partial Public Class MainForm
             modAttenPercent = 100.0 - ((modAttenDac / 65535) * 100)
 
             ' read laser modulation voltage setpoint
-            If readFloat(74, modulationV, 2) Then
+            If readFloat(QUERY_MODULATION_VOLTAGE, modulationV, 2) Then
                 Exit Sub
             End If
 
             ' set modulated voltage max value
-            settings(4).maxVal = 100 * modulationV
+            settings(settingType.LModI).maxVal = 100 * modulationV
 
             ' read laser setpoint mode
-            If readFlag(56, laserImode) Then
+            If readFlag(QUERY_LASER_MODE, laserImode) Then
                 Exit Sub
             End If
 
             ' read laser current limit
-            If readFloat(76, laserIlimit, 3) Then
+            If readFloat(QUERY_LASER_I_LIMIT, laserIlimit, 3) Then
                 Exit Sub
             End If
 
             ' read laser power limit
-            If readFloat(84, laserPlimit, 3) Then
+            If readFloat(QUERY_LASER_P_LIMIT, laserPlimit, 3) Then
                 Exit Sub
             End If
 
             ' read laser voltage limit
-            If readFloat(78, laserVlimit, 2) Then
+            If readFloat(QUERY_LASER_V_LIMIT, laserVlimit, 2) Then
                 Exit Sub
             End If
 
             ' read laser current limit off
-            If readFlag(60, laserIlimitOff) Then
+            If readFlag(QUERY_LASER_OFF_I_LIMIT_STATE, laserIlimitOff) Then
                 Exit Sub
             End If
 
             ' read laser power limit off
-            If readFlag(64, laserPlimitOff) Then
+            If readFlag(QUERY_LASER_OFF_P_LIMIT_STATE, laserPlimitOff) Then
                 Exit Sub
             End If
 
             ' read laser voltage limit off
-            If readFlag(62, laserVlimitOff) Then
+            If readFlag(QUERY_LASER_OFF_V_LIMIT_STATE, laserVlimitOff) Then
                 Exit Sub
             End If
 
             ' read laser modulation on
-            If readFlag(50, laserModulationOn) Then
+            If readFlag(QUERY_MODULATION_STATE, laserModulationOn) Then
                 Exit Sub
             End If
 
             ' read laser auto on
-            If readFlag(58, laserAutoOn) Then
+            If readFlag(QUERY_LASER_AUTO_ON, laserAutoOn) Then
                 Exit Sub
             End If
 
             ' read laser out only after tec out includeded in config
-            If readFlag(22, tecOnBeforeLaser) Then
+            If readFlag(QUERY_TECB4LASER, tecOnBeforeLaser) Then
                 Exit Sub
             End If
 
             ' read monitor pd bias on
-            If readFlag(52, monitorPDBiasOn) Then
+            If readFlag(QUERY_LASER_BIAS, monitorPDBiasOn) Then
                 Exit Sub
             End If
 
@@ -889,93 +889,93 @@ Partial Public Class MainForm
         If instrumentAttached Then
 
             ' read tec temperature setpoint
-            If readFloat(117, tecT, 2) Then
+            If readFloat(QUERY_TEC_SET_T, tecT, 2) Then
                 Exit Sub
             End If
 
             ' read tec temperature setpoint DAC
-            If readInteger(119, tecTdac) Then
+            If readInteger(QUERY_TEC_T_DAC, tecTdac) Then
                 Exit Sub
             End If
 
             ' read tec temperature setpoint gain
-            If readFloat(121, tecGain, 1) Then
+            If readFloat(QUERY_TEC_GAIN, tecGain, 1) Then
                 Exit Sub
             End If
 
             ' read tec temperature limit
-            If readFloat(125, tecTlimit, 2) Then
+            If readFloat(QUERY_TEC_T_LIMIT, tecTlimit, 2) Then
                 Exit Sub
             End If
 
             ' read tec voltage limit
-            If readFloat(127, tecVlimit, 2) Then
+            If readFloat(QUERY_TEC_V_LIMIT, tecVlimit, 2) Then
                 Exit Sub
             End If
 
             ' read tec temperature limit off
-            If readFlag(111, tecTlimitOff) Then
+            If readFlag(QUERY_TEC_OFF_T_LIMIT_STATE, tecTlimitOff) Then
                 Exit Sub
             End If
 
             ' read tec voltage limit off
-            If readFlag(113, tecVlimitOff) Then
+            If readFlag(QUERY_TEC_OFF_V_LIMIT_STATE, tecVlimitOff) Then
                 Exit Sub
             End If
 
             ' read tec controller error off
-            If readFlag(115, tecCntrlErrorOff) Then
+            If readFlag(QUERY_TEC_OFF_CNTRL_ERROR_STATE, tecCntrlErrorOff) Then
                 Exit Sub
             End If
 
             ' read tec auto on
-            If readFlag(109, tecAutoOn) Then
+            If readFlag(QUERY_TEC_AUTO_ON, tecAutoOn) Then
                 Exit Sub
             End If
 
             ' read tec steinhart constant a
-            If readSteinHartConstant(129, tecStnHrtCnstA) Then
+            If readSteinHartConstant(QUERY_STNHRT_HRT_CNST_A, tecStnHrtCnstA) Then
                 Exit Sub
             End If
 
             ' read tec steinhart constant b
-            If readSteinHartConstant(131, tecStnHrtCnstB) Then
+            If readSteinHartConstant(QUERY_STNHRT_HRT_CNST_B, tecStnHrtCnstB) Then
                 Exit Sub
             End If
 
             ' read tec steinhart constant c
-            If readSteinHartConstant(133, tecStnHrtCnstC) Then
+            If readSteinHartConstant(QUERY_STNHRT_HRT_CNST_C, tecStnHrtCnstC) Then
                 Exit Sub
             End If
 
             ' read case tec temperature setpoint
 
-            If readFloat(213, caseTecT, 2) Then
+            If readFloat(QUERY_CASE_SET_T, caseTecT, 2) Then
                 Exit Sub
             End If
 
             ' read case tec temperature setpoint DAC
-            If readInteger(215, caseTecTdac) Then
+            If readInteger(QUERY_CASE_T_DAC, caseTecTdac) Then
                 Exit Sub
             End If
 
             ' read case tec temperature limit
-            If readFloat(217, caseTecTlimit, 2) Then
+            If readFloat(QUERY_CASE_T_LIMIT, caseTecTlimit, 2) Then
                 Exit Sub
             End If
 
             ' read case tec temperature limit off
-            If readFlag(209, caseTecTlimitOff) Then
+            If readFlag(QUERY_CASE_OFF_T_LIMIT_STATE, caseTecTlimitOff) Then
                 Exit Sub
             End If
 
             ' read case tec controller error off
-            If readFlag(211, caseTecCntrlErrorOff) Then
+            If readFlag(QUERY_CASE_OFF_CNTRL_ERROR_STATE, caseTecCntrlErrorOff) Then
                 Exit Sub
             End If
 
             ' read case tec auto on
-            If readFlag(207, caseTecAutoOn) Then
+            If readFlag(QUERY_CASE_AUTO_ON, caseTecAutoOn) Then
                 Exit Sub
             End If
 
@@ -1066,24 +1066,24 @@ Partial Public Class MainForm
     Private Sub updateSystemSetupMenu()
 
         If instrumentAttached Then
-            If readString(11, description) Then
+            If readString(QUERY_DESCRIPTION, description) Then
                 Exit Sub
             End If
 
-            If readString(12, serialNumber) Then
+            If readString(QUERY_SERIAL_NUMBER, serialNumber) Then
                 Exit Sub
             End If
 
-            If readString(13, firmwareVer) Then
+            If readString(QUERY_FW_VERSION, firmwareVer) Then
                 Exit Sub
             End If
 
-            If readString(14, hardwareVer) Then
+            If readString(QUERY_HARDWARE_NUMBER, hardwareVer) Then
                 Exit Sub
             End If
 
             ' read power source
-            If readFlag(18, usbPowerSource) Then
+            If readFlag(QUERY_POWER_SOURCE, usbPowerSource) Then
                 Exit Sub
             End If
 
@@ -1095,7 +1095,7 @@ Partial Public Class MainForm
             End If
 
             ' read temperature
-            If readFloat(17, instrumentTemp, 1) Then
+            If readFloat(QUERY_INSTRUMENT_TEMP, instrumentTemp, 1) Then
                 Exit Sub
             End If
 
@@ -1109,12 +1109,12 @@ Partial Public Class MainForm
             End If
 
             ' flash limit condition
-            If readFlag(24, flashLimitCondition) Then
+            If readFlag(QUERY_FLASH_ON_LIMIT, flashLimitCondition) Then
                 Exit Sub
             End If
 
             ' button lockout
-            If readFlag(26, buttonLockout) Then
+            If readFlag(QUERY_BUTTON_LOCKOUT, buttonLockout) Then
                 Exit Sub
             End If
 
@@ -1238,15 +1238,15 @@ Partial Public Class MainForm
             If tecOnBeforeLaser And Not laserOn And Not tecOn Then
                 Dim response As MsgBoxResult = MsgBox("TEC OFF - Instrument set to require TEC On before Turning Laser On, Continue?", MsgBoxStyle.OkCancel, "CHECK TEC OUTPUT")
                 If response = MsgBoxResult.Ok Then
-                    ' Accepting the prompt calls updateTECState(1) before the laser state is
+                    ' Accepting the prompt calls updateTECState(OutputState.TurnOn) before the laser state is
                     ' changed.
-                    updateTECState(1)
+                    updateTECState(OutputState.TurnOn)
                 Else
                     Exit Sub
                 End If
             End If
 
-            updateLaserState(2)
+            updateLaserState(OutputState.Toggle)
             updateLaserMeasurements()
 
         End If
@@ -1283,13 +1283,13 @@ Partial Public Class MainForm
             If tecOnBeforeLaser And laserOn And tecOn Then
                 Dim response As MsgBoxResult = MsgBox("LASER ON - Instrument set to require TEC On with Laser On, Continue?", MsgBoxStyle.OkCancel, "CHECK LASER OUTPUT")
                 If response = MsgBoxResult.Ok Then
-                    updateLaserState(0)
+                    updateLaserState(OutputState.TurnOff)
                 Else
                     Exit Sub
                 End If
             End If
 
-            updateTECState(2)
+            updateTECState(OutputState.Toggle)
             updateTecMeasurements()
 
         End If
@@ -1323,7 +1323,7 @@ Partial Public Class MainForm
                 Exit Sub
             End If
 
-            updateCaseState(2)
+            updateCaseState(OutputState.Toggle)
             updateCaseMeasurements()
 
         End If
@@ -1380,7 +1380,7 @@ Partial Public Class MainForm
         If DescriptionRadioButton.Checked Then
             populateInstrumentsAvailable()
             ' The list order codes are 0 for serial number, 1 for description, and 2 for port.
-            instrumentList = 1
+            instrumentList = listType.Description
         End If
     End Sub
 
@@ -1394,7 +1394,7 @@ Partial Public Class MainForm
     Private Sub SerialNumberRadioButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SerialNumberRadioButton.Click
         If SerialNumberRadioButton.Checked Then
             populateInstrumentsAvailable()
-            instrumentList = 0
+            instrumentList = listType.SerialNum
         End If
     End Sub
 
@@ -1408,7 +1408,7 @@ Partial Public Class MainForm
     Private Sub PortRadioButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PortRadioButton.Click
         If PortRadioButton.Checked Then
             populateInstrumentsAvailable()
-            instrumentList = 2
+            instrumentList = listType.PortName
         End If
     End Sub
 

@@ -23,7 +23,7 @@ Partial Public Class MainForm
         If FactoryDefaultCheckBox.Checked = True Then
             exitChoice = MsgBox("RECALL FACTORY DEFAULTS : This operation will overwrite all user settings", MsgBoxStyle.YesNo, WARNING_TITLE)
             If exitChoice = MsgBoxResult.Yes Then
-                sendCommand(27)
+                sendCommand(SET_FACTORY_DEFAULTS)
                 updateSystemSetupMenu()
                 Exit Sub
             Else
@@ -44,7 +44,7 @@ Partial Public Class MainForm
                         myStream.Close()
                         Exit Sub
                     End If
-                    sendFlag(47, False)
+                    sendFlag(SET_LASER_STATE, False)
                 End If
                 ' Each setting is compared with the value held now and is only sent to the
                 ' instrument when it differs. Recalling the current state therefore sends nothing.
@@ -61,28 +61,28 @@ Partial Public Class MainForm
                             portIdentifier(selectedInstrument).description = description
                             populateInstrumentsAvailable()
                         End If
-                        sendString(10, UserDescriptionTextBox.Text)
+                        sendString(SET_DESCRIPTION, UserDescriptionTextBox.Text)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> flashLimitCondition Then
                         flashLimitCondition = l_temp
                         FlashLimitOnCheckBox.Checked = flashLimitCondition
-                        sendFlag(23, flashLimitCondition)
+                        sendFlag(SET_FLASH_ON_LIMIT, flashLimitCondition)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
                     If d_temp <> laserI Then
                         laserI = d_temp
                         LaserISetpointTextBox.Text = displayDouble(laserI, "N3")
-                        sendFloat(65, laserI)
+                        sendFloat(SET_LASER_I, laserI)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
                     If d_temp <> laserP Then
                         laserP = d_temp
                         LaserPSetpointTextBox.Text = displayDouble(laserP, "N3")
-                        sendFloat(79, laserP)
+                        sendFloat(SET_LASER_P, laserP)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
@@ -96,56 +96,56 @@ Partial Public Class MainForm
                     If d_temp <> laserIlimit Then
                         laserIlimit = d_temp
                         LaserILimitTextBox.Text = displayDouble(laserIlimit, "N3")
-                        sendFloat(75, laserIlimit)
+                        sendFloat(SET_LASER_I_LIMIT, laserIlimit)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
                     If d_temp <> laserPlimit Then
                         laserPlimit = d_temp
                         LaserPLimitTextBox.Text = displayDouble(laserPlimit, "N3")
-                        sendFloat(83, laserPlimit)
+                        sendFloat(SET_LASER_P_LIMIT, laserPlimit)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
                     If d_temp <> laserVlimit Then
                         laserVlimit = d_temp
                         LaserVLimitTextBox.Text = displayDouble(laserVlimit, "N3")
-                        sendFloat(77, laserVlimit)
+                        sendFloat(SET_LASER_V_LIMIT, laserVlimit)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
                     If d_temp <> modulationI Then
                         modulationI = d_temp
                         LaserModISetpointTextBox.Text = displayDouble(modulationI, "N3")
-                        sendFloat(69, modulationI)
+                        sendFloat(SET_MODULATION_CURRENT, modulationI)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
                     If d_temp <> modulationV Then
                         modulationV = d_temp
                         LaserModVSetpointTextBox.Text = displayDouble(modulationV, "N2")
-                        sendFloat(73, modulationV)
+                        sendFloat(SET_MODULATION_VOLTAGE, modulationV)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> laserIlimitOff Then
                         laserIlimitOff = l_temp
                         LaserOffILimitCheckBox.Checked = laserIlimitOff
-                        sendFlag(59, laserIlimitOff)
+                        sendFlag(LASER_OFF_I_LIMIT_STATE, laserIlimitOff)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> laserPlimitOff Then
                         laserPlimitOff = l_temp
                         LaserOffPLimitCheckBox.Checked = laserPlimitOff
-                        sendFlag(63, laserPlimitOff)
+                        sendFlag(LASER_OFF_P_LIMIT_STATE, laserPlimitOff)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> laserVlimitOff Then
                         laserVlimitOff = l_temp
                         LaserOffVLimitCheckBox.Checked = laserVlimitOff
-                        sendFlag(61, laserVlimitOff)
+                        sendFlag(LASER_OFF_V_LIMIT_STATE, laserVlimitOff)
                     End If
 
 
@@ -157,7 +157,7 @@ Partial Public Class MainForm
                         SetLaserModeCCRadioButton.Checked = laserImode
                         SetLaserModeCPRadioButton.Checked = Not laserImode
                         laserModeLabelUpdate()
-                        sendFlag(55, laserImode)
+                        sendFlag(SET_LASER_MODE, laserImode)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
@@ -168,21 +168,21 @@ Partial Public Class MainForm
                         Else
                             ModulationStateButton.Image = Image.FromFile(directory & "/SmallButtonOff.jpg")
                         End If
-                        sendFlag(49, laserModulationOn)
+                        sendFlag(SET_MODULATION_STATE, laserModulationOn)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> laserAutoOn Then
                         laserAutoOn = l_temp
                         LaserAutoOnCheckBox.Checked = laserAutoOn
-                        sendFlag(57, laserAutoOn)
+                        sendFlag(SET_LASER_AUTO_ON, laserAutoOn)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> tecOnBeforeLaser Then
                         tecOnBeforeLaser = l_temp
                         TecOnBeforeLaserCheckBox.Checked = tecOnBeforeLaser
-                        sendFlag(21, tecOnBeforeLaser)
+                        sendFlag(SET_TECB4LASER, tecOnBeforeLaser)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
@@ -193,7 +193,7 @@ Partial Public Class MainForm
                         Else
                             MonitorPDBiasVButton.Image = Image.FromFile(directory & "/SmallButtonOff.jpg")
                         End If
-                        sendFlag(51, monitorPDBiasOn)
+                        sendFlag(SET_LASER_BIAS, monitorPDBiasOn)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
@@ -209,14 +209,14 @@ Partial Public Class MainForm
                         tecT = d_temp
                         TecTSetpointTextBox.Text = displayDouble(tecT, "N2")
                         SetpointTecTTextBox.Text = displayDouble(tecT, "N2")
-                        sendFloat(116, tecT)
+                        sendFloat(SET_TEC_T, tecT)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
                     If d_temp <> tecGain Then
                         tecGain = d_temp
                         TecGainSetpointTextBox.Text = displayDouble(tecGain, "N1")
-                        sendFloat(120, tecGain)
+                        sendFloat(SET_TEC_GAIN, tecGain)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
@@ -224,7 +224,7 @@ Partial Public Class MainForm
                         tecTlimit = d_temp
                         TecTLimitTextBox.Text = displayDouble(tecTlimit, "N2")
                         LimitTecTTextBox.Text = displayDouble(tecTlimit, "N2")
-                        sendFloat(124, tecTlimit)
+                        sendFloat(SET_TEC_T_LIMIT, tecTlimit)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
@@ -232,7 +232,7 @@ Partial Public Class MainForm
                         tecVlimit = d_temp
                         TecVLimitTextBox.Text = displayDouble(tecVlimit, "N2")
                         LimitTecVTextBox.Text = displayDouble(tecVlimit, "N2")
-                        sendFloat(126, tecVlimit)
+                        sendFloat(SET_TEC_V_LIMIT, tecVlimit)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
@@ -241,49 +241,49 @@ Partial Public Class MainForm
                         ' The three constants use CStr rather than displayDouble, so they are
                         ' shown without fixed-decimal rounding.
                         SHSCATextBox.Text = CStr(tecStnHrtCnstA)
-                        sendFloat(128, tecStnHrtCnstA)
+                        sendFloat(SET_STNHRT_HRT_CNST_A, tecStnHrtCnstA)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
                     If d_temp <> tecStnHrtCnstB Then
                         tecStnHrtCnstB = d_temp
                         SHSCBTextBox.Text = CStr(tecStnHrtCnstB)
-                        sendFloat(130, tecStnHrtCnstB)
+                        sendFloat(SET_STNHRT_HRT_CNST_B, tecStnHrtCnstB)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
                     If d_temp <> tecStnHrtCnstC Then
                         tecStnHrtCnstC = d_temp
                         SHSCCTextBox.Text = CStr(tecStnHrtCnstC)
-                        sendFloat(132, tecStnHrtCnstC)
+                        sendFloat(SET_STNHRT_HRT_CNST_C, tecStnHrtCnstC)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> tecTlimitOff Then
                         tecTlimitOff = l_temp
                         TecOffTLimitCheckBox.Checked = tecTlimitOff
-                        sendFlag(110, tecTlimitOff)
+                        sendFlag(TEC_OFF_T_LIMIT_STATE, tecTlimitOff)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> tecVlimitOff Then
                         tecVlimitOff = l_temp
                         TecOffVLimitCheckBox.Checked = tecVlimitOff
-                        sendFlag(112, tecVlimitOff)
+                        sendFlag(TEC_OFF_V_LIMIT_STATE, tecVlimitOff)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> tecCntrlErrorOff Then
                         tecCntrlErrorOff = l_temp
                         tecCntrlErrorCheckBox.Checked = tecCntrlErrorOff
-                        sendFlag(114, tecCntrlErrorOff)
+                        sendFlag(TEC_OFF_CNTRL_ERROR_STATE, tecCntrlErrorOff)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> tecAutoOn Then
                         tecAutoOn = l_temp
                         TecAutoOnCheckBox.Checked = tecAutoOn
-                        sendFlag(108, tecAutoOn)
+                        sendFlag(SET_TEC_AUTO_ON, tecAutoOn)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
@@ -291,7 +291,7 @@ Partial Public Class MainForm
                         caseTecT = d_temp
                         CaseTecTSetpointTextBox.Text = displayDouble(caseTecT, "N2")
                         SetpointCaseTecTTextBox.Text = displayDouble(caseTecT, "N2")
-                        sendFloat(212, caseTecT)
+                        sendFloat(SET_CASE_T, caseTecT)
                     End If
 
                     d_temp = configBinaryReader.ReadDouble()
@@ -299,28 +299,28 @@ Partial Public Class MainForm
                         caseTecTlimit = d_temp
                         CaseTecTLimitTextBox.Text = displayDouble(caseTecTlimit, "N2")
                         LimitCaseTecTTextBox.Text = displayDouble(caseTecTlimit, "N2")
-                        sendFloat(216, caseTecTlimit)
+                        sendFloat(SET_CASE_T_LIMIT, caseTecTlimit)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> caseTecTlimitOff Then
                         caseTecTlimitOff = l_temp
                         CaseTecOffTLimitCheckBox.Checked = caseTecTlimitOff
-                        sendFlag(208, caseTecTlimitOff)
+                        sendFlag(CASE_OFF_T_LIMIT_STATE, caseTecTlimitOff)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> caseTecCntrlErrorOff Then
                         caseTecCntrlErrorOff = l_temp
                         CaseTecOffCntrlErrorCheckBox.Checked = caseTecCntrlErrorOff
-                        sendFlag(210, caseTecCntrlErrorOff)
+                        sendFlag(CASE_OFF_CNTRL_ERROR_STATE, caseTecCntrlErrorOff)
                     End If
 
                     l_temp = configBinaryReader.ReadBoolean()
                     If l_temp <> caseTecAutoOn Then
                         caseTecAutoOn = l_temp
                         CaseTecAutoOnCheckBox.Checked = caseTecAutoOn
-                        sendFlag(206, caseTecAutoOn)
+                        sendFlag(SET_CASE_AUTO_ON, caseTecAutoOn)
                     End If
 
                 Catch ex As Exception
@@ -440,18 +440,18 @@ Partial Public Class MainForm
     Private Sub SerialNumberTextBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SerialNumberTextBox.Click
         ' The read helpers return True on failure, so the box is updated only after a successful
         ' read. On failure it keeps its earlier text.
-        If readString(12, serialNumber) = False Then
+        If readString(QUERY_SERIAL_NUMBER, serialNumber) = False Then
             SerialNumberTextBox.Text = serialNumber
         End If
     End Sub
     Private Sub FirmwareVersionTextBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirmwareVersionTextBox.Click
-        If readString(13, firmwareVer) = False Then
+        If readString(QUERY_FW_VERSION, firmwareVer) = False Then
             FirmwareVersionTextBox.Text = firmwareVer
         End If
     End Sub
 
     Private Sub HardwareVersionTextBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HardwareVersionTextBox.Click
-        If readString(14, hardwareVer) = False Then
+        If readString(QUERY_HARDWARE_NUMBER, hardwareVer) = False Then
             HardwareVersionTextBox.Text = hardwareVer
         End If
     End Sub
@@ -459,7 +459,7 @@ Partial Public Class MainForm
     Private Sub InstrumentTempTextBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstrumentTempTextBox.Click
         InstrumentTempTextBox.Clear()
         ' On a failed read the box is left cleared.
-        If readFloat(17, instrumentTemp, 1) Then Exit Sub
+        If readFloat(QUERY_INSTRUMENT_TEMP, instrumentTemp, 1) Then Exit Sub
 
         ' Readings below -900 are shown as N/A instead of a number.
         If instrumentTemp < -900 Then
@@ -511,11 +511,11 @@ Partial Public Class MainForm
             If exitChoice <> MsgBoxResult.Ok Then
                 Exit Sub
             End If
-            updateTECState(1)
+            updateTECState(OutputState.TurnOn)
         End If
 
         ' Elsewhere in this file 0 and 1 are passed for off and on; the toggle handlers pass 2.
-        updateLaserState(2)
+        updateLaserState(OutputState.Toggle)
         updateLaserMeasurements()
 
     End Sub
@@ -535,10 +535,10 @@ Partial Public Class MainForm
             If exitChoice <> MsgBoxResult.Ok Then
                 Exit Sub
             End If
-            updateLaserState(0)
+            updateLaserState(OutputState.TurnOff)
         End If
 
-        updateTECState(2)
+        updateTECState(OutputState.Toggle)
         updateTecMeasurements()
 
     End Sub
@@ -557,13 +557,13 @@ Partial Public Class MainForm
             If exitChoice <> MsgBoxResult.Ok Then
                 Exit Sub
             End If
-            updateCaseState(0)
+            updateCaseState(OutputState.TurnOff)
         Else
             exitChoice = MsgBox("Select OK to Enable Case TEC Output", MsgBoxStyle.OkCancel, "CHANGE CASE TEC OUTPUT STATE")
             If exitChoice <> MsgBoxResult.Ok Then
                 Exit Sub
             End If
-            updateCaseState(1)
+            updateCaseState(OutputState.TurnOn)
         End If
 
         ' Refreshes stop at the first failed read, which leaves the later groups unrefreshed.
@@ -575,9 +575,9 @@ Partial Public Class MainForm
     Private Sub AllOutputsOFFToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllOutputsOFFToolStripMenuItem2.Click
         ' The laser is switched off before the TEC outputs, the reverse of the order used when
         ' switching everything on.
-        updateLaserState(0)
-        updateTECState(0)
-        updateCaseState(0)
+        updateLaserState(OutputState.TurnOff)
+        updateTECState(OutputState.TurnOff)
+        updateCaseState(OutputState.TurnOff)
         If Not updateLaserMeasurements() Then Exit Sub
         If Not updateTecMeasurements() Then Exit Sub
         updateCaseMeasurements()
@@ -597,9 +597,9 @@ Partial Public Class MainForm
 
         ' The order is case TEC, then TEC, then laser. The TEC is therefore already on when the
         ' laser is switched on, which meets tecOnBeforeLaser.
-        updateCaseState(1)
-        updateTECState(1)
-        updateLaserState(1)
+        updateCaseState(OutputState.TurnOn)
+        updateTECState(OutputState.TurnOn)
+        updateLaserState(OutputState.TurnOn)
         If Not updateCaseMeasurements() Then Exit Sub
         If Not updateTecMeasurements() Then Exit Sub
         updateLaserMeasurements()
@@ -656,7 +656,7 @@ Partial Public Class MainForm
             End If
         End If
         ' Display updates happen only on tab 2, while logging above runs whichever tab is shown.
-        If LdcmTabControl.SelectedIndex = 2 Then
+        If LdcmTabControl.SelectedIndex = tabMenu.Operation Then
             If updatePerformed Then
                 If readLaserMeasurements() Then
                     updatePerformed = False
@@ -719,22 +719,22 @@ Partial Public Class MainForm
     ''' failure, the fields read before it keep their new values and the rest keep their old ones.
     ''' </summary>
     Private Function readLaserMeasurements() As Boolean
-        If readFlag(18, usbPowerSource) Then Return False
-        If readFloat(40, measuredLaserI, 3) Then Return False
-        If readFloat(42, measuredLaserP, 3) Then Return False
-        If readFloat(41, measuredLaserV, 2) Then Return False
-        If readFlag(48, laserOn) Then Return False
-        If readFlag(43, laserIlimitState) Then Return False
-        If readFlag(44, laserVlimitState) Then Return False
-        If readFlag(45, laserPlimitState) Then Return False
-        If readFlag(46, laserInterlock) Then Return False
+        If readFlag(QUERY_POWER_SOURCE, usbPowerSource) Then Return False
+        If readFloat(QUERY_LASER_I, measuredLaserI, 3) Then Return False
+        If readFloat(QUERY_LASER_P, measuredLaserP, 3) Then Return False
+        If readFloat(QUERY_LASER_V, measuredLaserV, 2) Then Return False
+        If readFlag(QUERY_LASER_STATE, laserOn) Then Return False
+        If readFlag(QUERY_LASER_I_LIMIT_STATE, laserIlimitState) Then Return False
+        If readFlag(QUERY_LASER_V_LIMIT_STATE, laserVlimitState) Then Return False
+        If readFlag(QUERY_LASER_P_LIMIT_STATE, laserPlimitState) Then Return False
+        If readFlag(QUERY_LASER_INTERLOCK, laserInterlock) Then Return False
         Return True
 
     End Function
 
     ''' <summary>
     ''' Drives the laser button LED. With flashLimitCondition off, the LED just mirrors laserOn.
-    ''' Otherwise flashButtons(1) records that flashing is active, and the red LED is loaded and
+    ''' Otherwise flashButtons(flashButtonType.laserError) records that flashing is active, and the red LED is loaded and
     ''' flashButtonTimer enabled only on the first active call, not on repeats.
     ''' </summary>
     Private Sub flashLaserError(ByVal errorActive As Boolean)
@@ -748,18 +748,18 @@ Partial Public Class MainForm
         End If
 
         If errorActive Then
-            If Not flashButtons(1) Then
+            If Not flashButtons(flashButtonType.laserError) Then
                 LaserButtonLedPictureBox.Load(directory & "/ButtonLEDRed.jpg")
-                flashButtons(1) = True
+                flashButtons(flashButtonType.laserError) = True
                 flashButtonTimer.Enabled = True
             End If
         Else
-            If flashButtons(1) Then
+            If flashButtons(flashButtonType.laserError) Then
                 If laserIlimitState Or laserPlimitState Or laserVlimitState Then
                     Exit Sub
                 End If
                 LaserButtonLedPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
-                flashButtons(1) = False
+                flashButtons(flashButtonType.laserError) = False
             End If
         End If
     End Sub
@@ -808,7 +808,7 @@ Partial Public Class MainForm
                 Return False
             End If
         End If
-        If LdcmTabControl.SelectedIndex = 2 Then
+        If LdcmTabControl.SelectedIndex = tabMenu.Operation Then
             If updatePerformed Then
                 If readTecMeasurements() Then
                     updatePerformed = False
@@ -849,9 +849,9 @@ Partial Public Class MainForm
                     Else
                         TECLabel.Text = "Cool"
                     End If
-                    ' The button LED is set green only when flashButtons(2) is clear, so a running
+                    ' The button LED is set green only when flashButtons(flashButtonType.TECError) is clear, so a running
                     ' flash is not overwritten.
-                    If Not flashButtons(2) Then
+                    If Not flashButtons(flashButtonType.TECError) Then
                         TECButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
                     End If
                 Else

@@ -14,27 +14,27 @@ Partial Public Class MainForm
         '   If a read command fails, false is returned to the calling function. True is returned upon successful reading
         '   of all measurement values and flag values.
         ' This function reads in all applicable TEC measurements and status flags.
-        If readFloat(100, measuredTecT, 3) Then Return False
-        If readFloat(101, measuredTecV, 2) Then Return False
-        If readFloat(102, measuredTecI, 3) Then Return False
+        If readFloat(QUERY_TEC_T, measuredTecT, 3) Then Return False
+        If readFloat(QUERY_TEC_V, measuredTecV, 2) Then Return False
+        If readFloat(QUERY_TEC_I, measuredTecI, 3) Then Return False
 
-        If readFlag(107, tecOn) Then Return False
+        If readFlag(QUERY_TEC_STATE, tecOn) Then Return False
         ' The heating flag is only queried while the TEC is on. When it is off, tecHeating keeps
         ' whatever was last read.
         If tecOn Then
-            If readFlag(141, tecHeating) Then Return False
+            If readFlag(QUERY_TEC_HC_STATE, tecHeating) Then Return False
         End If
         ' The three state flags are read whether or not the TEC is on, so limit and
         ' controller-error indication still updates with the output off.
-        If readFlag(103, tecTlimitState) Then Return False
-        If readFlag(104, tecVlimitState) Then Return False
-        If readFlag(105, tecCntrlErrorState) Then Return False
+        If readFlag(QUERY_TEC_T_LIMIT_STATE, tecTlimitState) Then Return False
+        If readFlag(QUERY_TEC_V_LIMIT_STATE, tecVlimitState) Then Return False
+        If readFlag(QUERY_TEC_CNTRL_ERROR_STATE, tecCntrlErrorState) Then Return False
 
         Return True
     End Function
 
     ''' <summary>
-    ''' flashButtons(2) belongs to the TEC button. Once it is set, the red LED is loaded only on the
+    ''' flashButtons(flashButtonType.TECError) belongs to the TEC button. Once it is set, the red LED is loaded only on the
     ''' first active error, which keeps repeated error reports from restarting the flash.
     ''' </summary>
     Private Sub flashTecError(ByVal errorActive As Boolean)
@@ -54,17 +54,17 @@ Partial Public Class MainForm
             ' The flashing branch only runs when flashLimitCondition is set. Otherwise the LED
             ' simply follows tecOn and no flash state changes.
             If errorActive Then
-                If Not flashButtons(2) Then
+                If Not flashButtons(flashButtonType.TECError) Then
                     TECButtonLEDPictureBox.Load(directory & "/ButtonLEDRed.jpg")
-                    flashButtons(2) = True
+                    flashButtons(flashButtonType.TECError) = True
                     flashButtonTimer.Enabled = True
                 End If
             Else
                 ' Flashing stops only when every TEC error state has cleared. A False call made
                 ' while another limit is still active leaves the LED flashing.
-                If flashButtons(2) And (Not tecCntrlErrorState) And (Not tecTlimitState) And (Not tecVlimitState) Then
+                If flashButtons(flashButtonType.TECError) And (Not tecCntrlErrorState) And (Not tecTlimitState) And (Not tecVlimitState) Then
                     TECButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
-                    flashButtons(2) = False
+                    flashButtons(flashButtonType.TECError) = False
                 End If
             End If
         End If
@@ -111,7 +111,7 @@ Partial Public Class MainForm
 
         ' The case readings are only displayed, and only fetched when not logging, while tab index
         ' 2 is selected.
-        If LdcmTabControl.SelectedIndex = 2 Then
+        If LdcmTabControl.SelectedIndex = tabMenu.Operation Then
             If measurementsGood Then
                 ' The branch is reached only when the logging path did not already read, so the
                 ' instrument is queried at most once per update.
@@ -155,9 +155,9 @@ Partial Public Class MainForm
                     Else
                         CaseLabel.Text = "Cool"
                     End If
-                    ' The green LED is not loaded while flashButtons(3) is set, so the flashing
+                    ' The green LED is not loaded while flashButtons(flashButtonType.CaseError) is set, so the flashing
                     ' red indication is not overwritten.
-                    If Not flashButtons(3) Then
+                    If Not flashButtons(flashButtonType.CaseError) Then
                         ' if case TEC button is not flashing currently...
                         CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
                     End If
@@ -178,7 +178,7 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' Same rules as flashTecError, applied to the case TEC through flashButtons(3) and its two
+    ''' Same rules as flashTecError, applied to the case TEC through flashButtons(flashButtonType.CaseError) and its two
     ''' error states. The case TEC has no voltage limit state.
     ''' </summary>
     Private Sub flashCaseError(ByVal errorActive As Boolean)
@@ -192,17 +192,17 @@ Partial Public Class MainForm
             ' and no other action required
         Else
             If errorActive Then
-                If Not flashButtons(3) Then
+                If Not flashButtons(flashButtonType.CaseError) Then
                     CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDRed.jpg")
-                    flashButtons(3) = True
+                    flashButtons(flashButtonType.CaseError) = True
                     flashButtonTimer.Enabled = True
                 End If
             Else
                 ' Both case error states must be clear before the flash stops and the LED returns
                 ' to green.
-                If flashButtons(3) And (Not caseTecCntrlErrorState) And (Not caseTecTlimitState) Then
+                If flashButtons(flashButtonType.CaseError) And (Not caseTecCntrlErrorState) And (Not caseTecTlimitState) Then
                     CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
-                    flashButtons(3) = False
+                    flashButtons(flashButtonType.CaseError) = False
                 End If
             End If
         End If
@@ -218,16 +218,16 @@ Partial Public Class MainForm
         '   If a read command fails, false is returned to the calling function. True is returned upon successful reading
         '   of all measurement values and flag values.
         ' This function reads in all applicable case TEC measurements and status flags.
-        If readFloat(200, measuredCaseTecT, 3) Then Return False
-        If readFloat(201, measuredCaseTecV, 2) Then Return False
+        If readFloat(QUERY_CASE_T, measuredCaseTecT, 3) Then Return False
+        If readFloat(QUERY_CASE_V, measuredCaseTecV, 2) Then Return False
 
-        If readFlag(205, caseTecOn) Then Return False
+        If readFlag(QUERY_CASE_STATE, caseTecOn) Then Return False
         ' caseTecHeating is only refreshed while the case TEC is on.
         If caseTecOn Then
-            If readFlag(222, caseTecHeating) Then Return False
+            If readFlag(QUERY_CASE_HC_STATE, caseTecHeating) Then Return False
         End If
-        If readFlag(202, caseTecTlimitState) Then Return False
-        If readFlag(203, caseTecCntrlErrorState) Then Return False
+        If readFlag(QUERY_CASE_T_LIMIT_STATE, caseTecTlimitState) Then Return False
+        If readFlag(QUERY_CASE_CNTRL_ERROR_STATE, caseTecCntrlErrorState) Then Return False
 
         Return True
     End Function
@@ -242,12 +242,12 @@ Partial Public Class MainForm
         '   state is sent to the laser control instrument and firmware performs safety check during this operation.
         '   A flag is read back to determine if laser is succesfully turned on.
         Select Case requestedState
-            Case 0
+            Case OutputState.TurnOff
                 laserOn = False
                 LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
-            Case 1
+            Case OutputState.TurnOn
                 laserOn = True
-            Case 2
+            Case OutputState.Toggle
                 If laserOn Then
                     laserOn = False
                     LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
@@ -257,19 +257,19 @@ Partial Public Class MainForm
         End Select
         ' The request is sent before any read-back, so the instrument always receives the new
         ' state even when the laser tab is not shown.
-        sendFlag(47, laserOn)
+        sendFlag(SET_LASER_STATE, laserOn)
 
         ' The LED and the turn-on read-back only happen with tab index 2 selected. On other tabs,
         ' turning on relies solely on the flag just sent.
-        If LdcmTabControl.SelectedIndex = 2 Then ' if the laser tab is open update LEDs
+        If LdcmTabControl.SelectedIndex = tabMenu.Operation Then ' if the laser tab is open update LEDs
             If laserOn Then
                 ' Application.DoEvents in the loop below would let measurement timer ticks run.
                 ' Stopping the timer keeps their instrument traffic out of the read-back polling.
                 measureTimer.Enabled = False ' disable timer while polling Red Pitaya for laser on state read-back
                 LaserButtonLedPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
-                ' flashButtons(0) flashes the laser button while the instrument is being polled
+                ' flashButtons(flashButtonType.laserOn) flashes the laser button while the instrument is being polled
                 ' for the on state.
-                flashButtons(0) = True
+                flashButtons(flashButtonType.laserOn) = True
                 laserGoingOnCounter = 0 ' initialize ten count timeout timer
                 flashButtonTimer.Enabled = True
                 laserGoingOn = True
@@ -281,7 +281,7 @@ Partial Public Class MainForm
                     Application.DoEvents()
                     ' A failed read of flag 48 shows a red LED and ends polling. laserOn then
                     ' holds whatever the failed read left in it.
-                    If readFlag(48, laserOn) Then
+                    If readFlag(QUERY_LASER_STATE, laserOn) Then
                         LaserButtonLedPictureBox.Load(directory & "/ButtonLEDRed.jpg")
                         Exit Do
                     End If
@@ -295,7 +295,7 @@ Partial Public Class MainForm
                     If laserGoingOn = False Then
                         LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
                         laserOn = False
-                        sendFlag(47, laserOn) ' this forces the TEC off again if we got turned off by firmware
+                        sendFlag(SET_LASER_STATE, laserOn) ' this forces the TEC off again if we got turned off by firmware
                         Exit Do
                     End If
                     ' Polling gives up once laserGoingOnCounter passes 10, i.e. on its 11th count,
@@ -308,11 +308,11 @@ Partial Public Class MainForm
                 ' Both flags are cleared after every exit path, so flashing stops whatever the
                 ' outcome.
                 laserGoingOn = False
-                flashButtons(0) = False
+                flashButtons(flashButtonType.laserOn) = False
             Else
                 ' Turning off cancels both laser-related flashes.
-                If flashButtons(0) Then flashButtons(0) = False
-                If flashButtons(1) Then flashButtons(1) = False
+                If flashButtons(flashButtonType.laserOn) Then flashButtons(flashButtonType.laserOn) = False
+                If flashButtons(flashButtonType.laserError) Then flashButtons(flashButtonType.laserError) = False
                 LaserButtonLedPictureBox.Load(directory & "/ButtonLEDOff.jpg")
             End If
             ' The measurement timer is turned back on whenever tab index 2 is selected, whatever
@@ -330,11 +330,11 @@ Partial Public Class MainForm
         '   state is sent to the laser control instrument and firmware performs safety check during this operation.
         '   A flag is read back to determine if laser is succesfully turned on.
         Select Case requestedState
-            Case 0
+            Case OutputState.TurnOff
                 tecOn = False
-            Case 1
+            Case OutputState.TurnOn
                 tecOn = True
-            Case 2
+            Case OutputState.Toggle
                 If tecOn Then
                     tecOn = False
                 Else
@@ -343,9 +343,9 @@ Partial Public Class MainForm
         End Select
         ' The request goes out on flag 106 and the accepted state is read back from flag 107.
         ' tecOn therefore ends up with the instrument's answer, not the request.
-        sendFlag(106, tecOn)
+        sendFlag(SET_TEC_STATE, tecOn)
         ' If the read-back fails, tecOn keeps the requested value and the LED is left as it was.
-        If readFlag(107, tecOn) Then Exit Sub
+        If readFlag(QUERY_TEC_STATE, tecOn) Then Exit Sub
         If tecOn Then
             TECButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
         Else
@@ -363,11 +363,11 @@ Partial Public Class MainForm
         '   state is sent to the laser control instrument and firmware performs safety check during this operation.
         '   A flag is read back to determine if laser is succesfully turned on.
         Select Case requestedState
-            Case 0
+            Case OutputState.TurnOff
                 caseTecOn = False
-            Case 1
+            Case OutputState.TurnOn
                 caseTecOn = True
-            Case 2
+            Case OutputState.Toggle
                 If caseTecOn Then
                     caseTecOn = False
                 Else
@@ -375,9 +375,9 @@ Partial Public Class MainForm
                 End If
         End Select
         ' caseTecOn is overwritten by the read-back below, so a refused request shows as off.
-        sendFlag(204, caseTecOn)
+        sendFlag(SET_CASE_STATE, caseTecOn)
         ' On a failed read-back, caseTecOn keeps the requested value and the LED is not updated.
-        If readFlag(205, caseTecOn) Then Exit Sub
+        If readFlag(QUERY_CASE_STATE, caseTecOn) Then Exit Sub
         If caseTecOn Then
             CaseButtonLEDPictureBox.Load(directory & "/ButtonLEDGreen.jpg")
         Else
@@ -530,7 +530,7 @@ Partial Public Class MainForm
         ' here.
         If description <> UserDescriptionTextBox.Text Then
             description = UserDescriptionTextBox.Text
-            sendString(10, description)
+            sendString(SET_DESCRIPTION, description)
             ' The selected entry in portIdentifier is kept in step with the instrument, so a
             ' refreshed list shows the new text.
             portIdentifier(selectedInstrument).description = description
@@ -545,13 +545,13 @@ Partial Public Class MainForm
         '   limit condition while not on that tab. If the 'flashing limit state condition is turned off,
         '   all buttons have flashing disabled
         flashLimitCondition = FlashLimitOnCheckBox.Checked
-        sendFlag(23, flashLimitCondition)
+        sendFlag(SET_FLASH_ON_LIMIT, flashLimitCondition)
         ' Turning the option off clears the flashes for indices 1 to 3 and stops the flash timer.
-        ' flashButtons(0) is left for updateLaserState to manage.
+        ' flashButtons(flashButtonType.laserOn) is left for updateLaserState to manage.
         If flashLimitCondition = False Then
-            flashButtons(1) = False
-            flashButtons(2) = False
-            flashButtons(3) = False
+            flashButtons(flashButtonType.laserError) = False
+            flashButtons(flashButtonType.TECError) = False
+            flashButtons(flashButtonType.CaseError) = False
             flashButtonTimer.Enabled = False
         End If
     End Sub
@@ -561,7 +561,7 @@ Partial Public Class MainForm
         If ButtonLockoutCheckBox.Checked <> buttonLockout Then
             ' The flag is sent only when the checkbox differs from the stored state.
             buttonLockout = ButtonLockoutCheckBox.Checked
-            sendFlag(25, buttonLockout)
+            sendFlag(SET_BUTTON_LOCKOUT, buttonLockout)
         End If
     End Sub
 
@@ -577,7 +577,7 @@ Partial Public Class MainForm
             monitorPDBiasOn = True
             MonitorPDBiasVButton.Image = Image.FromFile(directory & "/SmallButtonOn.jpg")
         End If
-        sendFlag(51, monitorPDBiasOn)
+        sendFlag(SET_LASER_BIAS, monitorPDBiasOn)
     End Sub
 
     Private Sub LogDataCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LogDataCheckBox.Click
@@ -637,7 +637,7 @@ Partial Public Class MainForm
                 If warningResponse = MsgBoxResult.No Then Exit Sub
                 ' When the change is accepted with the laser on, the laser is turned off before the
                 ' new cathode setting is sent.
-                updateLaserState(0)
+                updateLaserState(OutputState.TurnOff)
             End If
             Cathode12RadioButton.Checked = Not pin3
             Cathode3RadioButton.Checked = pin3
@@ -669,12 +669,12 @@ Partial Public Class MainForm
                 warningResponse = MsgBox("LASER ON : Do You Want To Change Mode!", MsgBoxStyle.YesNo, WARNING_TITLE)
                 If warningResponse = MsgBoxResult.No Then Exit Sub
                 ' The laser is turned off before the mode changes.
-                updateLaserState(0)
+                updateLaserState(OutputState.TurnOff)
             End If
             SetLaserModeCPRadioButton.Checked = Not isCCmode
             SetLaserModeCCRadioButton.Checked = isCCmode
             laserImode = isCCmode
-            sendFlag(55, laserImode)
+            sendFlag(SET_LASER_MODE, laserImode)
         End If
     End Sub
 
@@ -689,12 +689,12 @@ Partial Public Class MainForm
             laserModulationOn = True
             ModulationStateButton.Image = Image.FromFile(directory & "/SmallButtonOn.jpg")
         End If
-        sendFlag(49, laserModulationOn)
+        sendFlag(SET_MODULATION_STATE, laserModulationOn)
     End Sub
 
     Private Sub TecOnBeforeLaserCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TecOnBeforeLaserCheckBox.Click
         tecOnBeforeLaser = TecOnBeforeLaserCheckBox.Checked
-        sendFlag(21, tecOnBeforeLaser)
+        sendFlag(SET_TECB4LASER, tecOnBeforeLaser)
     End Sub
 
     ''' <summary>
@@ -719,57 +719,57 @@ Partial Public Class MainForm
         End If
         ' Disabling needs no confirmation and is sent straight away.
         laserAutoOn = LaserAutoOnCheckBox.Checked
-        sendFlag(57, laserAutoOn)
+        sendFlag(SET_LASER_AUTO_ON, laserAutoOn)
     End Sub
 
     Private Sub LaserOffILimitCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LaserOffILimitCheckBox.Click
         laserIlimitOff = LaserOffILimitCheckBox.Checked
-        sendFlag(59, laserIlimitOff)
+        sendFlag(LASER_OFF_I_LIMIT_STATE, laserIlimitOff)
     End Sub
 
     Private Sub LaserOffPLimitCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LaserOffPLimitCheckBox.Click
         laserPlimitOff = LaserOffPLimitCheckBox.Checked
-        sendFlag(63, laserPlimitOff)
+        sendFlag(LASER_OFF_P_LIMIT_STATE, laserPlimitOff)
     End Sub
 
     Private Sub LaserOffVLimitCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LaserOffVLimitCheckBox.Click
         laserVlimitOff = LaserOffVLimitCheckBox.Checked
-        sendFlag(61, laserVlimitOff)
+        sendFlag(LASER_OFF_V_LIMIT_STATE, laserVlimitOff)
     End Sub
 
     Private Sub TecAutoOnCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TecAutoOnCheckBox.Click
         tecAutoOn = TecAutoOnCheckBox.Checked
-        sendFlag(108, tecAutoOn)
+        sendFlag(SET_TEC_AUTO_ON, tecAutoOn)
     End Sub
 
     Private Sub TecOffTLimitCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TecOffTLimitCheckBox.Click
         tecTlimitOff = TecOffTLimitCheckBox.Checked
-        sendFlag(110, tecTlimitOff)
+        sendFlag(TEC_OFF_T_LIMIT_STATE, tecTlimitOff)
     End Sub
 
     Private Sub TecOffVLimitCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TecOffVLimitCheckBox.Click
         tecVlimitOff = TecOffVLimitCheckBox.Checked
-        sendFlag(112, tecVlimitOff)
+        sendFlag(TEC_OFF_V_LIMIT_STATE, tecVlimitOff)
     End Sub
 
     Private Sub tecCntrlErrorCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tecCntrlErrorCheckBox.Click
         tecCntrlErrorOff = tecCntrlErrorCheckBox.Checked
-        sendFlag(114, tecCntrlErrorOff)
+        sendFlag(TEC_OFF_CNTRL_ERROR_STATE, tecCntrlErrorOff)
     End Sub
 
     Private Sub CaseTecAutoOnCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CaseTecAutoOnCheckBox.Click
         caseTecAutoOn = CaseTecAutoOnCheckBox.Checked
-        sendFlag(206, caseTecAutoOn)
+        sendFlag(SET_CASE_AUTO_ON, caseTecAutoOn)
     End Sub
 
     Private Sub CaseTecOffTLimitCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CaseTecOffTLimitCheckBox.Click
         caseTecTlimitOff = CaseTecOffTLimitCheckBox.Checked
-        sendFlag(208, caseTecTlimitOff)
+        sendFlag(CASE_OFF_T_LIMIT_STATE, caseTecTlimitOff)
     End Sub
 
     Private Sub CaseTecOffCntrlErrorCheckBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CaseTecOffCntrlErrorCheckBox.Click
         caseTecCntrlErrorOff = CaseTecOffCntrlErrorCheckBox.Checked
-        sendFlag(210, caseTecCntrlErrorOff)
+        sendFlag(CASE_OFF_CNTRL_ERROR_STATE, caseTecCntrlErrorOff)
     End Sub
 
     ''' <summary>
@@ -835,14 +835,14 @@ Partial Public Class MainForm
             ' Only Enter sends from this handler. The Leave handler validates and sends again, so
             ' a value confirmed with Enter is checked a second time when focus leaves.
             If e.KeyCode = Keys.Enter Then
-                If validateDoubleValue(laserI, SetpointLaserIPTextBox, 0, "Laser Current Setpoint") Then
-                    sendFloat(65, laserI)
+                If validateDoubleValue(laserI, SetpointLaserIPTextBox, settingType.LaserI, "Laser Current Setpoint") Then
+                    sendFloat(SET_LASER_I, laserI)
                 End If
             End If
         Else
             If (e.KeyCode = Keys.Enter) Then
-                If validateDoubleValue(laserP, SetpointLaserIPTextBox, 1, "Laser Power Setpoint") Then
-                    sendFloat(79, laserP)
+                If validateDoubleValue(laserP, SetpointLaserIPTextBox, settingType.LaserP, "Laser Power Setpoint") Then
+                    sendFloat(SET_LASER_P, laserP)
                 End If
             End If
         End If
@@ -858,12 +858,12 @@ Partial Public Class MainForm
         '   we check here that an updated value should be sent to the instrument on the Leave event or the
         '   step-wise controls are disabled and kept at the last valid setting.
         If laserImode Then
-            If validateDoubleValue(laserI, SetpointLaserIPTextBox, 0, "Laser Current Setpoint") Then
-                sendFloat(65, laserI)
+            If validateDoubleValue(laserI, SetpointLaserIPTextBox, settingType.LaserI, "Laser Current Setpoint") Then
+                sendFloat(SET_LASER_I, laserI)
             End If
         Else
-            If validateDoubleValue(laserP, SetpointLaserIPTextBox, 1, "Laser Power Setpoint") Then
-                sendFloat(79, laserP)
+            If validateDoubleValue(laserP, SetpointLaserIPTextBox, settingType.LaserP, "Laser Power Setpoint") Then
+                sendFloat(SET_LASER_P, laserP)
             End If
         End If
     End Sub
@@ -879,14 +879,14 @@ Partial Public Class MainForm
         '   step-wise controls are disabled and kept at the last valid setting.
         If laserImode Then
             If (e.KeyCode = Keys.Enter) Then
-                If validateDoubleValue(laserIlimit, LimitLaserIPTextBox, 0, "Laser Current Limit Setpoint") Then
-                    sendFloat(75, laserIlimit)
+                If validateDoubleValue(laserIlimit, LimitLaserIPTextBox, settingType.LaserI, "Laser Current Limit Setpoint") Then
+                    sendFloat(SET_LASER_I_LIMIT, laserIlimit)
                 End If
             End If
         Else
             If (e.KeyCode = Keys.Enter) Then
-                If validateDoubleValue(laserPlimit, LimitLaserIPTextBox, 1, "Laser Power Limit Setpoint") Then
-                    sendFloat(83, laserPlimit)
+                If validateDoubleValue(laserPlimit, LimitLaserIPTextBox, settingType.LaserP, "Laser Power Limit Setpoint") Then
+                    sendFloat(SET_LASER_P_LIMIT, laserPlimit)
                 End If
             End If
         End If
@@ -899,12 +899,12 @@ Partial Public Class MainForm
         '   we check here that an updated value should be sent to the instrument on the Leave event or the
         '   step-wise controls are disabled and kept at the last valid setting.
         If laserImode Then
-            If validateDoubleValue(laserIlimit, LimitLaserIPTextBox, 0, "Laser Current Limit Setpoint") Then
-                sendFloat(75, laserIlimit)
+            If validateDoubleValue(laserIlimit, LimitLaserIPTextBox, settingType.LaserI, "Laser Current Limit Setpoint") Then
+                sendFloat(SET_LASER_I_LIMIT, laserIlimit)
             End If
         Else
-            If validateDoubleValue(laserPlimit, LimitLaserIPTextBox, 1, "Laser Power Limit Setpoint") Then
-                sendFloat(83, laserPlimit)
+            If validateDoubleValue(laserPlimit, LimitLaserIPTextBox, settingType.LaserP, "Laser Power Limit Setpoint") Then
+                sendFloat(SET_LASER_P_LIMIT, laserPlimit)
             End If
         End If
     End Sub
@@ -919,8 +919,8 @@ Partial Public Class MainForm
         '   be sent to the instrument on the Enter key press or the step-wise controls are disabled and kept
         '   at the last valid setting.
         If (e.KeyCode = Keys.Enter) Then
-            If validateDoubleValue(laserVlimit, LimitLaserVTextBox, 2, "Laser Voltage Limit Setpoint") Then
-                sendFloat(77, laserVlimit)
+            If validateDoubleValue(laserVlimit, LimitLaserVTextBox, settingType.LaserV, "Laser Voltage Limit Setpoint") Then
+                sendFloat(SET_LASER_V_LIMIT, laserVlimit)
             End If
         End If
     End Sub
@@ -931,8 +931,8 @@ Partial Public Class MainForm
         '   and can only be modified in user selectable step sizes. Therefore, we check here that an
         '   updated value should be sent to the instrument on the Leave event or the step-wise
         '   controls are disabled and kept at the last valid setting.
-        If validateDoubleValue(laserVlimit, LimitLaserVTextBox, 2, "Laser Voltage Limit Setpoint") Then
-            sendFloat(77, laserVlimit)
+        If validateDoubleValue(laserVlimit, LimitLaserVTextBox, settingType.LaserV, "Laser Voltage Limit Setpoint") Then
+            sendFloat(SET_LASER_V_LIMIT, laserVlimit)
         End If
     End Sub
 
@@ -948,8 +948,8 @@ Partial Public Class MainForm
         '   the last valid temperature setting.
         If (e.KeyCode = Keys.Enter) Then
             ' The Enter path sends without reading back tecTdac. Only the Leave path reads it.
-            If validateDoubleValue(tecT, SetpointTecTTextBox, 7, "Internal TEC Temperature Setpoint") Then
-                sendFloat(116, tecT)
+            If validateDoubleValue(tecT, SetpointTecTTextBox, settingType.TECT, "Internal TEC Temperature Setpoint") Then
+                sendFloat(SET_TEC_T, tecT)
             End If
         End If
     End Sub
@@ -960,11 +960,11 @@ Partial Public Class MainForm
         '   can only be modified in 0.1 degree C steps. Therefore, we check here that an updated value
         '   should be sent to the instrument on the Leave event or the control is disabled to
         '   the last valid temperature setting.
-        If validateDoubleValue(tecT, SetpointTecTTextBox, 7, "Internal TEC Temperature Setpoint") Then
-            sendFloat(116, tecT)
+        If validateDoubleValue(tecT, SetpointTecTTextBox, settingType.TECT, "Internal TEC Temperature Setpoint") Then
+            sendFloat(SET_TEC_T, tecT)
             ' tecTdac is read back after sending, so it holds the DAC value the instrument
             ' actually applied.
-            readInteger(119, tecTdac) ' read back DAC value in case setting failed and dac set to nearest throw
+            readInteger(QUERY_TEC_T_DAC, tecTdac) ' read back DAC value in case setting failed and dac set to nearest throw
         End If
     End Sub
 
@@ -975,8 +975,8 @@ Partial Public Class MainForm
             '   can only be modified in 0.1 degree C steps. Therefore, we check here that an updated value
             '   should be sent to the instrument on the Enter key press or the control is disabled to
             '   the last valid temperature setting.
-            If validateDoubleValue(tecTlimit, LimitTecTTextBox, 7, "Internal TEC Temperature Limit") Then
-                sendFloat(124, tecTlimit)
+            If validateDoubleValue(tecTlimit, LimitTecTTextBox, settingType.TECT, "Internal TEC Temperature Limit") Then
+                sendFloat(SET_TEC_T_LIMIT, tecTlimit)
             End If
         End If
     End Sub
@@ -987,8 +987,8 @@ Partial Public Class MainForm
         '   can only be modified in 0.1 degree C steps. Therefore, we check here that an updated value
         '   should be sent to the instrument on the Leave event or the control is disabled to
         '   the last valid temperature setting.
-        If validateDoubleValue(tecTlimit, LimitTecTTextBox, 7, "Internal TEC Temperature Limit") Then
-            sendFloat(124, tecTlimit)
+        If validateDoubleValue(tecTlimit, LimitTecTTextBox, settingType.TECT, "Internal TEC Temperature Limit") Then
+            sendFloat(SET_TEC_T_LIMIT, tecTlimit)
         End If
     End Sub
 
@@ -999,8 +999,8 @@ Partial Public Class MainForm
         '   be sent to the instrument on the Enter key press or the step-wise controls are disabled and kept
         '   at the last valid setting.
         If (e.KeyCode = Keys.Enter) Then
-            If validateDoubleValue(tecVlimit, LimitTecVTextBox, 8, "Internal TEC Voltage Limit") Then
-                sendFloat(126, tecVlimit)
+            If validateDoubleValue(tecVlimit, LimitTecVTextBox, settingType.TECV, "Internal TEC Voltage Limit") Then
+                sendFloat(SET_TEC_V_LIMIT, tecVlimit)
             End If
         End If
     End Sub
@@ -1011,8 +1011,8 @@ Partial Public Class MainForm
         '   and can only be modified in user selectable step sizes. Therefore, we check here that an
         '   updated value should be sent to the instrument on the Leave event or the step-wise
         '   controls are disabled and kept at the last valid setting.
-        If validateDoubleValue(tecVlimit, LimitTecVTextBox, 8, "Internal TEC Voltage Limit") Then
-            sendFloat(126, tecVlimit)
+        If validateDoubleValue(tecVlimit, LimitTecVTextBox, settingType.TECV, "Internal TEC Voltage Limit") Then
+            sendFloat(SET_TEC_V_LIMIT, tecVlimit)
         End If
     End Sub
 
@@ -1026,10 +1026,10 @@ Partial Public Class MainForm
         '   should be sent to the instrument on the Enter key press or the control is disabled to
         '   the last valid temperature setting.
         If (e.KeyCode = Keys.Enter) Then
-            If validateDoubleValue(caseTecT, SetpointCaseTecTTextBox, 10, "Case TEC Temperature Setpoint") Then
-                sendFloat(212, caseTecT)
+            If validateDoubleValue(caseTecT, SetpointCaseTecTTextBox, settingType.CaseT, "Case TEC Temperature Setpoint") Then
+                sendFloat(SET_CASE_T, caseTecT)
                 ' Both the Enter and Leave paths read back caseTecTdac after sending.
-                readInteger(215, caseTecTdac) ' read back DAC value in case setting failed and dac set to nearest throw
+                readInteger(QUERY_CASE_T_DAC, caseTecTdac) ' read back DAC value in case setting failed and dac set to nearest throw
             End If
         End If
     End Sub
@@ -1039,9 +1039,9 @@ Partial Public Class MainForm
         '   controlled by a 12-bit digital to analog convertor (DAC) on the laser control instrument and
         '   can only be modified in 0.1 degree C steps. Therefore, we check here that an updated value
         '   should be sent to the instrument on the Leave event or the control is disabled.
-        If validateDoubleValue(caseTecT, SetpointCaseTecTTextBox, 10, "Case TEC Temperature Setpoint") Then
-            sendFloat(212, caseTecT)
-            readInteger(215, caseTecTdac) ' read back DAC value in case setting failed and dac set to nearest throw
+        If validateDoubleValue(caseTecT, SetpointCaseTecTTextBox, settingType.CaseT, "Case TEC Temperature Setpoint") Then
+            sendFloat(SET_CASE_T, caseTecT)
+            readInteger(QUERY_CASE_T_DAC, caseTecTdac) ' read back DAC value in case setting failed and dac set to nearest throw
         End If
     End Sub
 
@@ -1052,8 +1052,8 @@ Partial Public Class MainForm
             '   can only be modified in 0.1 degree C steps. Therefore, we check here that an updated value
             '   should be sent to the instrument on the Enter key press or the control is disabled to
             '   the last valid temperature setting.
-            If validateDoubleValue(caseTecTlimit, LimitCaseTecTTextBox, 10, "Case TEC Temperature Limit") Then
-                sendFloat(216, caseTecTlimit)
+            If validateDoubleValue(caseTecTlimit, LimitCaseTecTTextBox, settingType.CaseT, "Case TEC Temperature Limit") Then
+                sendFloat(SET_CASE_T_LIMIT, caseTecTlimit)
             End If
         End If
     End Sub
@@ -1064,8 +1064,8 @@ Partial Public Class MainForm
         '   can only be modified in 0.1 degree C steps. Therefore, we check here that an updated value
         '   should be sent to the instrument on the Leave event or the control is disabled to
         '   the last valid temperature setting.
-        If validateDoubleValue(caseTecTlimit, LimitCaseTecTTextBox, 10, "Case TEC Temperature Limit") Then
-            sendFloat(216, caseTecTlimit)
+        If validateDoubleValue(caseTecTlimit, LimitCaseTecTTextBox, settingType.CaseT, "Case TEC Temperature Limit") Then
+            sendFloat(SET_CASE_T_LIMIT, caseTecTlimit)
         End If
     End Sub
 
@@ -1080,10 +1080,10 @@ Partial Public Class MainForm
             '   instrument and can only be modified within user selectable step sizes. Therefore, we
             '   check here that an updated value should be sent to the instrument on the Enter key press
             '   or the step-wise controls are disabled and kept at the last valid step.
-            If validateDoubleValue(laserI, LaserISetpointTextBox, 0, "Laser Current Setpoint") Then
+            If validateDoubleValue(laserI, LaserISetpointTextBox, settingType.LaserI, "Laser Current Setpoint") Then
                 ' Laser current setpoint: the same command and validation index as the Laser tab
                 ' box.
-                sendFloat(65, laserI)
+                sendFloat(SET_LASER_I, laserI)
             End If
         End If
     End Sub
@@ -1094,8 +1094,8 @@ Partial Public Class MainForm
         '   instrument and can only be modified within user selectable step sizes. Therefore, we
         '   check here that an updated value should be sent to the instrument on the Leave event
         '   or the step-wise controls are disabled and kept at the last valid step.
-        If validateDoubleValue(laserI, LaserISetpointTextBox, 0, "Laser Current Setpoint") Then
-            sendFloat(65, laserI)
+        If validateDoubleValue(laserI, LaserISetpointTextBox, settingType.LaserI, "Laser Current Setpoint") Then
+            sendFloat(SET_LASER_I, laserI)
         End If
     End Sub
 
@@ -1106,8 +1106,8 @@ Partial Public Class MainForm
             '   instrument and can only be modified within user selectable step sizes. Therefore, we
             '   check here that an updated value should be sent to the instrument on the Enter key press
             '   or the step-wise controls are disabled and kept at the last valid step.
-            If validateDoubleValue(laserP, LaserPSetpointTextBox, 1, "Laser Power Setpoint") Then
-                sendFloat(79, laserP)
+            If validateDoubleValue(laserP, LaserPSetpointTextBox, settingType.LaserP, "Laser Power Setpoint") Then
+                sendFloat(SET_LASER_P, laserP)
             End If
         End If
     End Sub
@@ -1118,8 +1118,8 @@ Partial Public Class MainForm
         '   instrument and can only be modified within user selectable step sizes. Therefore, we
         '   check here that an updated value should be sent to the instrument on the Leave event
         '   or the step-wise controls are disabled and kept at the last valid step.
-        If validateDoubleValue(laserP, LaserPSetpointTextBox, 1, "Laser Power Setpoint") Then
-            sendFloat(79, laserP)
+        If validateDoubleValue(laserP, LaserPSetpointTextBox, settingType.LaserP, "Laser Power Setpoint") Then
+            sendFloat(SET_LASER_P, laserP)
         End If
     End Sub
 
@@ -1130,8 +1130,8 @@ Partial Public Class MainForm
             '   instrument and can only be modified within user selectable step sizes. Therefore, we
             '   check here that an updated value should be sent to the instrument on the Enter key press
             '   or the step-wise controls are disabled and kept at the last valid step.
-            If validateDoubleValue(laserIlimit, LaserILimitTextBox, 0, "Laser Current Limit Setpoint") Then
-                sendFloat(75, laserIlimit)
+            If validateDoubleValue(laserIlimit, LaserILimitTextBox, settingType.LaserI, "Laser Current Limit Setpoint") Then
+                sendFloat(SET_LASER_I_LIMIT, laserIlimit)
             End If
         End If
     End Sub
@@ -1142,8 +1142,8 @@ Partial Public Class MainForm
         '   instrument and can only be modified within user selectable step sizes. Therefore, we
         '   check here that an updated value should be sent to the instrument on the Leave event
         '   or the step-wise controls are disabled and kept at the last valid step.
-        If validateDoubleValue(laserIlimit, LaserILimitTextBox, 0, "Laser Current Limit Setpoint") Then
-            sendFloat(75, laserIlimit)
+        If validateDoubleValue(laserIlimit, LaserILimitTextBox, settingType.LaserI, "Laser Current Limit Setpoint") Then
+            sendFloat(SET_LASER_I_LIMIT, laserIlimit)
         End If
     End Sub
 
@@ -1154,8 +1154,8 @@ Partial Public Class MainForm
             '   instrument and can only be modified within user selectable step sizes. Therefore, we
             '   check here that an updated value should be sent to the instrument on the Enter key press
             '   or the step-wise controls are disabled and kept at the last valid step.
-            If validateDoubleValue(laserPlimit, LaserPLimitTextBox, 1, "Laser Power Limit Setpoint") Then
-                sendFloat(83, laserPlimit)
+            If validateDoubleValue(laserPlimit, LaserPLimitTextBox, settingType.LaserP, "Laser Power Limit Setpoint") Then
+                sendFloat(SET_LASER_P_LIMIT, laserPlimit)
             End If
         End If
     End Sub
@@ -1166,8 +1166,8 @@ Partial Public Class MainForm
         '   instrument and can only be modified within user selectable step sizes. Therefore, we
         '   check here that an updated value should be sent to the instrument on the Leave event
         '   or the step-wise controls are disabled and kept at the last valid step.
-        If validateDoubleValue(laserPlimit, LaserPLimitTextBox, 1, "Laser Power Limit Setpoint") Then
-            sendFloat(83, laserPlimit)
+        If validateDoubleValue(laserPlimit, LaserPLimitTextBox, settingType.LaserP, "Laser Power Limit Setpoint") Then
+            sendFloat(SET_LASER_P_LIMIT, laserPlimit)
         End If
     End Sub
 
@@ -1178,8 +1178,8 @@ Partial Public Class MainForm
             '   instrument and can only be modified within user selectable step sizes. Therefore, we
             '   check here that an updated value should be sent to the instrument on the Enter key press
             '   or the step-wise controls are disabled and kept at the last valid step.
-            If validateDoubleValue(laserVlimit, LaserVLimitTextBox, 2, "Laser Voltage Limit Setpoint") Then
-                sendFloat(77, laserVlimit)
+            If validateDoubleValue(laserVlimit, LaserVLimitTextBox, settingType.LaserV, "Laser Voltage Limit Setpoint") Then
+                sendFloat(SET_LASER_V_LIMIT, laserVlimit)
             End If
         End If
     End Sub
@@ -1190,8 +1190,8 @@ Partial Public Class MainForm
         '   instrument and can only be modified within user selectable step sizes. Therefore, we
         '   check here that an updated value should be sent to the instrument on the Leave event
         '   or the step-wise controls are disabled and kept at the last valid step.
-        If validateDoubleValue(laserVlimit, LaserVLimitTextBox, 2, "Laser Voltage Limit Setpoint") Then
-            sendFloat(77, laserVlimit)
+        If validateDoubleValue(laserVlimit, LaserVLimitTextBox, settingType.LaserV, "Laser Voltage Limit Setpoint") Then
+            sendFloat(SET_LASER_V_LIMIT, laserVlimit)
         End If
     End Sub
 

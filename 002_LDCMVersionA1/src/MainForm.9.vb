@@ -78,18 +78,18 @@ Partial Public Class MainForm
     Private Sub LaserModISetpointTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LaserModISetpointTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             If validateDoubleValue(modulationI, LaserModISetpointTextBox, settingType.LModI, "Laser Modulation Current Setpoint") Then
-                sendFloat(69, modulationI)
+                sendFloat(SET_MODULATION_CURRENT, modulationI)
                 ' A current write changes the attenuation DAC on the device, so it is read back to
                 ' keep the spinner in step.
-                readInteger(72, modAttenDac)
+                readInteger(QUERY_MODULATION_ATTEN_DAC, modAttenDac)
                 LaserModSetDACNumericUpDown.Value = displayInteger(modAttenDac)
             End If
         End If
     End Sub
     Private Sub LaserModISetpointTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LaserModISetpointTextBox.Leave
         If validateDoubleValue(modulationI, LaserModISetpointTextBox, settingType.LModI, "Laser Modulation Current Setpoint") Then
-            sendFloat(69, modulationI)
-            readInteger(72, modAttenDac)
+            sendFloat(SET_MODULATION_CURRENT, modulationI)
+            readInteger(QUERY_MODULATION_ATTEN_DAC, modAttenDac)
             LaserModSetDACNumericUpDown.Value = displayInteger(modAttenDac)
         End If
     End Sub
@@ -101,11 +101,11 @@ Partial Public Class MainForm
                 settings(settingType.LModI).maxVal = 100 * modulationV
                 ' A voltage write changes both the attenuation DAC and the modulation current, so
                 ' both are read back.
-                sendFloat(73, modulationV)
-                readInteger(72, modAttenDac)
+                sendFloat(SET_MODULATION_VOLTAGE, modulationV)
+                readInteger(QUERY_MODULATION_ATTEN_DAC, modAttenDac)
                 LaserModSetDACNumericUpDown.Value = displayInteger(modAttenDac)
                 ' Displays update only when readFloat returns False.
-                If Not readFloat(70, modulationI, 3) Then
+                If Not readFloat(QUERY_MODULATION_CURRENT, modulationI, 3) Then
                     LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
                 End If
             End If
@@ -116,10 +116,10 @@ Partial Public Class MainForm
             ' On Leave the current maximum follows the voltage before anything is sent, whatever
             ' the readback returns.
             settings(settingType.LModI).maxVal = 100 * modulationV
-            sendFloat(73, modulationV)
-            readInteger(72, modAttenDac)
+            sendFloat(SET_MODULATION_VOLTAGE, modulationV)
+            readInteger(QUERY_MODULATION_ATTEN_DAC, modAttenDac)
             LaserModSetDACNumericUpDown.Value = displayInteger(modAttenDac)
-            If Not readFloat(70, modulationI, 3) Then LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
+            If Not readFloat(QUERY_MODULATION_CURRENT, modulationI, 3) Then LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
         End If
     End Sub
     Private Sub LaserModPercentNumericTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LaserModPercentNumericTextBox.KeyDown
@@ -134,8 +134,8 @@ Partial Public Class MainForm
                 LaserModSetDACNumericUpDown.Value = displayInteger(modAttenDac)
                 ' The UInt16 conversion throws OverflowException outside 0 to 65535, which holds
                 ' only while the percentage stays within 0 to 100.
-                sendDACSetting(71, CType(modAttenDac, UInt16))
-                If Not readFloat(70, modulationI, 3) Then LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
+                sendDACSetting(SET_MODULATION_ATTEN_DAC, CType(modAttenDac, UInt16))
+                If Not readFloat(QUERY_MODULATION_CURRENT, modulationI, 3) Then LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
             End If
         End If
     End Sub
@@ -143,8 +143,8 @@ Partial Public Class MainForm
         If validateDoubleValue(modAttenPercent, LaserModPercentNumericTextBox, settingType.LModPercent, "Laser Modulation Percent Attenuation Setpoint") Then
             modAttenDac = (100 - modAttenPercent) / 100 * 65535
             LaserModSetDACNumericUpDown.Value = displayInteger(modAttenDac)
-            sendDACSetting(71, CType(modAttenDac, UInt16))
-            If Not readFloat(70, modulationI, 3) Then LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
+            sendDACSetting(SET_MODULATION_ATTEN_DAC, CType(modAttenDac, UInt16))
+            If Not readFloat(QUERY_MODULATION_CURRENT, modulationI, 3) Then LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
         End If
     End Sub
     Private Sub LaserModSetDACNumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LaserModSetDACNumericUpDown.ValueChanged
@@ -155,8 +155,8 @@ Partial Public Class MainForm
                 modAttenDac = LaserModSetDACNumericUpDown.Value
                 ' CUShort throws OverflowException if the spinner allows a value outside 0 to
                 ' 65535.
-                sendDACSetting(71, CUShort(modAttenDac))
-                If Not readFloat(70, modulationI, 3) Then LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
+                sendDACSetting(SET_MODULATION_ATTEN_DAC, CUShort(modAttenDac))
+                If Not readFloat(QUERY_MODULATION_CURRENT, modulationI, 3) Then LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
                 ' This is the inverse of the percent-to-DAC mapping. DAC 49151 gives 100 -
                 ' 74.9996, about 25.0004 percent.
                 modAttenPercent = 100 - ((modAttenDac / 65535) * 100)
@@ -169,17 +169,17 @@ Partial Public Class MainForm
     Private Sub TecTSetpointTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TecTSetpointTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             If validateDoubleValue(tecT, TecTSetpointTextBox, settingType.TECT, "Internal TEC Temperature Setpoint") Then
-                sendFloat(116, tecT)
+                sendFloat(SET_TEC_T, tecT)
                 ' The spinner is refreshed only when readInteger returns False. It shows the DAC
                 ' value the device derived from the new temperature.
-                If Not readInteger(119, tecTdac) Then TecTSetDACNumericUpDown.Value = displayInteger(tecTdac)
+                If Not readInteger(QUERY_TEC_T_DAC, tecTdac) Then TecTSetDACNumericUpDown.Value = displayInteger(tecTdac)
             End If
         End If
     End Sub
     Private Sub TecTSetpointTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TecTSetpointTextBox.Leave
         If validateDoubleValue(tecT, TecTSetpointTextBox, settingType.TECT, "Internal TEC Temperature Setpoint") Then
-            sendFloat(116, tecT)
-            If Not readInteger(119, tecTdac) Then TecTSetDACNumericUpDown.Value = displayInteger(tecTdac)
+            sendFloat(SET_TEC_T, tecT)
+            If Not readInteger(QUERY_TEC_T_DAC, tecTdac) Then TecTSetDACNumericUpDown.Value = displayInteger(tecTdac)
         End If
     End Sub
     ''' <summary>
@@ -190,8 +190,8 @@ Partial Public Class MainForm
         If tecTdac <> -1 Then 'prevent when assigning the current value at startup
             If TecTSetDACNumericUpDown.Value <> tecTdac Then
                 tecTdac = TecTSetDACNumericUpDown.Value
-                sendDACSetting(118, CUShort(tecTdac))
-                If Not readFloat(117, tecT, 2) Then TecTSetpointTextBox.Text = displayDouble(tecT, settings(settingType.TECT).NumericFormat)
+                sendDACSetting(SET_TEC_T_DAC, CUShort(tecTdac))
+                If Not readFloat(QUERY_TEC_SET_T, tecT, 2) Then TecTSetpointTextBox.Text = displayDouble(tecT, settings(settingType.TECT).NumericFormat)
             End If
         End If
     End Sub
@@ -199,32 +199,32 @@ Partial Public Class MainForm
         If e.KeyCode = Keys.Enter Then
             ' The limit is checked against the TECT entry, so it has the same bounds as the
             ' setpoint.
-            If validateDoubleValue(tecTlimit, TecTLimitTextBox, settingType.TECT, "Internal TEC Temperature Limit") Then sendFloat(124, tecTlimit)
+            If validateDoubleValue(tecTlimit, TecTLimitTextBox, settingType.TECT, "Internal TEC Temperature Limit") Then sendFloat(SET_TEC_T_LIMIT, tecTlimit)
         End If
     End Sub
     Private Sub TecTLimitTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TecTLimitTextBox.Leave
         ' The limit is checked against the TECT entry, so it has the same bounds as the setpoint.
-        If validateDoubleValue(tecTlimit, TecTLimitTextBox, settingType.TECT, "Internal TEC Temperature Limit") Then sendFloat(124, tecTlimit)
+        If validateDoubleValue(tecTlimit, TecTLimitTextBox, settingType.TECT, "Internal TEC Temperature Limit") Then sendFloat(SET_TEC_T_LIMIT, tecTlimit)
     End Sub
     Private Sub TecVLimitTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TecVLimitTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
-            If validateDoubleValue(tecVlimit, TecVLimitTextBox, settingType.TECV, "Internal TEC Voltage Limit") Then sendFloat(126, tecVlimit)
+            If validateDoubleValue(tecVlimit, TecVLimitTextBox, settingType.TECV, "Internal TEC Voltage Limit") Then sendFloat(SET_TEC_V_LIMIT, tecVlimit)
         End If
     End Sub
     Private Sub TecVLimitTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TecVLimitTextBox.Leave
-        If validateDoubleValue(tecVlimit, TecVLimitTextBox, settingType.TECV, "Internal TEC Voltage Limit") Then sendFloat(126, tecVlimit)
+        If validateDoubleValue(tecVlimit, TecVLimitTextBox, settingType.TECV, "Internal TEC Voltage Limit") Then sendFloat(SET_TEC_V_LIMIT, tecVlimit)
     End Sub
     Private Sub SHSCATextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SHSCATextBox.Leave
         ' Nothing is sent unless the constant actually changed.
         If steinhartChanged(SHSCATextBox, tecStnHrtCnstA) Then
-            sendFloat(128, tecStnHrtCnstA)
+            sendFloat(SET_STNHRT_HRT_CNST_A, tecStnHrtCnstA)
         End If
     End Sub
     Private Sub SHSCBTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SHSCBTextBox.Leave
-        If steinhartChanged(SHSCBTextBox, tecStnHrtCnstB) Then sendFloat(130, tecStnHrtCnstB)
+        If steinhartChanged(SHSCBTextBox, tecStnHrtCnstB) Then sendFloat(SET_STNHRT_HRT_CNST_B, tecStnHrtCnstB)
     End Sub
     Private Sub SHSCCTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SHSCCTextBox.Leave
-        If steinhartChanged(SHSCCTextBox, tecStnHrtCnstC) Then sendFloat(132, tecStnHrtCnstC)
+        If steinhartChanged(SHSCCTextBox, tecStnHrtCnstC) Then sendFloat(SET_STNHRT_HRT_CNST_C, tecStnHrtCnstC)
     End Sub
     ''' <summary>
     ''' The thermistor constants have no range check. Any numeric entry that differs from the stored
@@ -253,27 +253,27 @@ Partial Public Class MainForm
     Private Sub TecGainSetpointTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TecGainSetpointTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             If validateDoubleValue(tecGain, TecGainSetpointTextBox, settingType.TECGain, "Internal TEC Gain Setpoint") Then _
-                 sendFloat(120, tecGain)
+                 sendFloat(SET_TEC_GAIN, tecGain)
         End If
     End Sub
     Private Sub TecGainSetpointTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TecGainSetpointTextBox.Leave
         If validateDoubleValue(tecGain, TecGainSetpointTextBox, settingType.TECGain, "Internal TEC Gain Setpoint") Then _
-        sendFloat(120, tecGain)
+        sendFloat(SET_TEC_GAIN, tecGain)
     End Sub
 
     Private Sub CaseTecTSetpointTextBox_KeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CaseTecTSetpointTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             If validateDoubleValue(caseTecT, CaseTecTSetpointTextBox, settingType.CaseT, "Case TEC Temperature Setpoint") Then
-                sendFloat(212, caseTecT)
-                If Not readInteger(215, caseTecTdac) Then CaseTecTSetDACNumericUpDown.Value = displayInteger(caseTecTdac)
+                sendFloat(SET_CASE_T, caseTecT)
+                If Not readInteger(QUERY_CASE_T_DAC, caseTecTdac) Then CaseTecTSetDACNumericUpDown.Value = displayInteger(caseTecTdac)
             End If
         End If
     End Sub
     Private Sub CaseTecTSetpointTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaseTecTSetpointTextBox.Leave
         If validateDoubleValue(caseTecT, CaseTecTSetpointTextBox, settingType.CaseT, "Case TEC Temperature Setpoint") Then
-            sendFloat(212, caseTecT)
+            sendFloat(SET_CASE_T, caseTecT)
             ' The spinner is refreshed only when readInteger returns False.
-            If Not readInteger(215, caseTecTdac) Then CaseTecTSetDACNumericUpDown.Value = displayInteger(caseTecTdac)
+            If Not readInteger(QUERY_CASE_T_DAC, caseTecTdac) Then CaseTecTSetDACNumericUpDown.Value = displayInteger(caseTecTdac)
         End If
     End Sub
     ''' <summary>
@@ -284,8 +284,8 @@ Partial Public Class MainForm
         If caseTecTdac <> -1 Then 'prevent when assigning the current value at startup
             If CaseTecTSetDACNumericUpDown.Value <> caseTecTdac Then
                 caseTecTdac = CaseTecTSetDACNumericUpDown.Value
-                sendDACSetting(214, CUShort(caseTecTdac))
-                If Not readFloat(213, caseTecT, 2) Then CaseTecTSetpointTextBox.Text = displayDouble(caseTecT, settings(settingType.CaseT).NumericFormat)
+                sendDACSetting(SET_CASE_T_DAC, CUShort(caseTecTdac))
+                If Not readFloat(QUERY_CASE_SET_T, caseTecT, 2) Then CaseTecTSetpointTextBox.Text = displayDouble(caseTecT, settings(settingType.CaseT).NumericFormat)
             End If
         End If
     End Sub
@@ -293,12 +293,12 @@ Partial Public Class MainForm
         If e.KeyCode = Keys.Enter Then
             ' The limit is checked against the CaseT entry, so it has the same bounds as the
             ' setpoint.
-            If validateDoubleValue(caseTecTlimit, CaseTecTLimitTextBox, settingType.CaseT, "Case TEC Temperature Limit") Then sendFloat(216, caseTecTlimit)
+            If validateDoubleValue(caseTecTlimit, CaseTecTLimitTextBox, settingType.CaseT, "Case TEC Temperature Limit") Then sendFloat(SET_CASE_T_LIMIT, caseTecTlimit)
         End If
     End Sub
     Private Sub caseTecTLimitTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaseTecTLimitTextBox.Leave
         ' The limit is checked against the CaseT entry, so it has the same bounds as the setpoint.
-        If validateDoubleValue(caseTecTlimit, CaseTecTLimitTextBox, settingType.CaseT, "Case TEC Temperature Limit") Then sendFloat(216, caseTecTlimit)
+        If validateDoubleValue(caseTecTlimit, CaseTecTLimitTextBox, settingType.CaseT, "Case TEC Temperature Limit") Then sendFloat(SET_CASE_T_LIMIT, caseTecTlimit)
     End Sub
 
     ''' <summary>
@@ -342,7 +342,7 @@ Partial Public Class MainForm
     Private Sub MeasuredLaserITextBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasuredLaserITextBox.Click
         ' Measured readings refresh only when their box is clicked. Nothing updates them in the
         ' background.
-        If Not readFloat(40, measuredLaserI, 3) Then 'measured laser current
+        If Not readFloat(QUERY_LASER_I, measuredLaserI, 3) Then 'measured laser current
             MeasuredLaserITextBox.Text = displayDouble(measuredLaserI, "N3")
             ' The caret moves to the end with nothing selected, so the new reading is not
             ' highlighted.
@@ -350,20 +350,20 @@ Partial Public Class MainForm
         End If
     End Sub
     Private Sub MeasuredLaserPTextBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasuredLaserPTextBox.Click
-        If Not readFloat(42, measuredLaserP, 3) Then 'measured photodiode current
+        If Not readFloat(QUERY_LASER_P, measuredLaserP, 3) Then 'measured photodiode current
             MeasuredLaserPTextBox.Text = displayDouble(measuredLaserP, "N3")
             MeasuredLaserPTextBox.Select(MeasuredLaserPTextBox.TextLength, 0)
         End If
     End Sub
     Private Sub MeasuredLaserVTextBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasuredLaserVTextBox.Click
-        If Not readFloat(41, measuredLaserV, 2) Then 'measured laser voltage
+        If Not readFloat(QUERY_LASER_V, measuredLaserV, 2) Then 'measured laser voltage
             MeasuredLaserVTextBox.Text = displayDouble(measuredLaserV, "N2")
             MeasuredLaserVTextBox.Select(MeasuredLaserVTextBox.TextLength, 0)
         End If
     End Sub
 
     Private Sub MeasuredTecTTextBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasuredTecTTextBox.Click
-        If Not readFloat(100, measuredTecT, 3) Then 'Measured TEC Temperature
+        If Not readFloat(QUERY_TEC_T, measuredTecT, 3) Then 'Measured TEC Temperature
             ' Temperature text comes from displayMeasuredTecTemperature rather than a fixed
             ' numeric format.
             MeasuredTecTTextBox.Text = displayMeasuredTecTemperature(measuredTecT)
@@ -371,20 +371,20 @@ Partial Public Class MainForm
         End If
     End Sub
     Private Sub MeasuredTecVTextBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasuredTecVTextBox.Click
-        If Not readFloat(101, measuredTecV, 2) Then 'Measured TEC Voltage
+        If Not readFloat(QUERY_TEC_V, measuredTecV, 2) Then 'Measured TEC Voltage
             MeasuredTecVTextBox.Text = displayDouble(measuredTecV, "N2")
             MeasuredTecVTextBox.Select(MeasuredTecVTextBox.TextLength, 0)
         End If
     End Sub
     Private Sub MeasuredTecITextBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasuredTecITextBox.Click
-        If Not readFloat(102, measuredTecI, 2) Then 'Measured TEC Current
+        If Not readFloat(QUERY_TEC_I, measuredTecI, 2) Then 'Measured TEC Current
             MeasuredTecITextBox.Text = displayDouble(measuredTecI, "N3")
             MeasuredTecITextBox.Select(MeasuredTecITextBox.TextLength, 0)
         End If
     End Sub
 
     Private Sub MeasuredCaseTecTTextBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasuredCaseTecTTextBox.Click
-        If Not readFloat(200, measuredCaseTecT, 3) Then 'Measured Case TEC Temperature
+        If Not readFloat(QUERY_CASE_T, measuredCaseTecT, 3) Then 'Measured Case TEC Temperature
             ' Temperature text comes from displayMeasuredTecTemperature rather than a fixed
             ' numeric format.
             MeasuredCaseTecTTextBox.Text = displayMeasuredTecTemperature(measuredCaseTecT)
@@ -392,7 +392,7 @@ Partial Public Class MainForm
         End If
     End Sub
     Private Sub MeasuredCaseTecVTextBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasuredCaseTecVTextBox.Click
-        If Not readFloat(201, measuredCaseTecV, 2) Then 'Measured Case TEC Voltage
+        If Not readFloat(QUERY_CASE_V, measuredCaseTecV, 2) Then 'Measured Case TEC Voltage
             MeasuredCaseTecVTextBox.Text = displayDouble(measuredCaseTecV, "N2")
             MeasuredCaseTecVTextBox.Select(MeasuredCaseTecVTextBox.TextLength, 0)
         End If
