@@ -21,7 +21,7 @@ Partial Public Class MainForm
     Shared flashButtonTimer As New Timers.Timer  'used for battery low indication
 
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim I As Integer
 
@@ -88,7 +88,7 @@ Partial Public Class MainForm
     ''' e.Cancel is never set, so the form closes whether the user answers Yes or No. Outputs stay
     ''' on after No.
     ''' </summary>
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub MainForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         Dim userInputResult As MsgBoxResult
 

@@ -409,7 +409,6 @@ Partial Public Class MainForm
     '
 
     Public Function txRxMsg(ByVal txMsg() As Byte, ByRef rxMsg() As Byte, ByVal chkError As Boolean) As Boolean
-        Dim OK_TIMEOUT As Boolean = True
         Dim crc(1) As Byte
         Dim response As Boolean = False
 

@@ -134,7 +134,7 @@ Partial Public Class MainForm
                 LaserModSetDACNumericUpDown.Value = displayInteger(modAttenDac)
                 ' The UInt16 conversion throws OverflowException outside 0 to 65535, which holds
                 ' only while the percentage stays within 0 to 100.
-                sendDACSetting(SET_MODULATION_ATTEN_DAC, CType(modAttenDac, UInt16))
+                sendDACSetting(SET_MODULATION_ATTEN_DAC, modAttenDac)
                 If Not readFloat(QUERY_MODULATION_CURRENT, modulationI, 3) Then LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
             End If
         End If
@@ -143,7 +143,7 @@ Partial Public Class MainForm
         If validateDoubleValue(modAttenPercent, LaserModPercentNumericTextBox, settingType.LModPercent, "Laser Modulation Percent Attenuation Setpoint") Then
             modAttenDac = (100 - modAttenPercent) / 100 * 65535
             LaserModSetDACNumericUpDown.Value = displayInteger(modAttenDac)
-            sendDACSetting(SET_MODULATION_ATTEN_DAC, CType(modAttenDac, UInt16))
+            sendDACSetting(SET_MODULATION_ATTEN_DAC, modAttenDac)
             If Not readFloat(QUERY_MODULATION_CURRENT, modulationI, 3) Then LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
         End If
     End Sub
@@ -153,9 +153,9 @@ Partial Public Class MainForm
             ' assigns Value from that field. That keeps programmatic updates from being resent.
             If LaserModSetDACNumericUpDown.Value <> modAttenDac Then
                 modAttenDac = LaserModSetDACNumericUpDown.Value
-                ' CUShort throws OverflowException if the spinner allows a value outside 0 to
-                ' 65535.
-                sendDACSetting(SET_MODULATION_ATTEN_DAC, CUShort(modAttenDac))
+                ' The UInt16 conversion throws OverflowException if the spinner allows a value
+                ' outside 0 to 65535.
+                sendDACSetting(SET_MODULATION_ATTEN_DAC, modAttenDac)
                 If Not readFloat(QUERY_MODULATION_CURRENT, modulationI, 3) Then LaserModISetpointTextBox.Text = displayDouble(modulationI, settings(settingType.LModI).NumericFormat)
                 ' This is the inverse of the percent-to-DAC mapping. DAC 49151 gives 100 -
                 ' 74.9996, about 25.0004 percent.
@@ -190,7 +190,7 @@ Partial Public Class MainForm
         If tecTdac <> -1 Then 'prevent when assigning the current value at startup
             If TecTSetDACNumericUpDown.Value <> tecTdac Then
                 tecTdac = TecTSetDACNumericUpDown.Value
-                sendDACSetting(SET_TEC_T_DAC, CUShort(tecTdac))
+                sendDACSetting(SET_TEC_T_DAC, tecTdac)
                 If Not readFloat(QUERY_TEC_SET_T, tecT, 2) Then TecTSetpointTextBox.Text = displayDouble(tecT, settings(settingType.TECT).NumericFormat)
             End If
         End If
@@ -284,7 +284,7 @@ Partial Public Class MainForm
         If caseTecTdac <> -1 Then 'prevent when assigning the current value at startup
             If CaseTecTSetDACNumericUpDown.Value <> caseTecTdac Then
                 caseTecTdac = CaseTecTSetDACNumericUpDown.Value
-                sendDACSetting(SET_CASE_T_DAC, CUShort(caseTecTdac))
+                sendDACSetting(SET_CASE_T_DAC, caseTecTdac)
                 If Not readFloat(QUERY_CASE_SET_T, caseTecT, 2) Then CaseTecTSetpointTextBox.Text = displayDouble(caseTecT, settings(settingType.CaseT).NumericFormat)
             End If
         End If

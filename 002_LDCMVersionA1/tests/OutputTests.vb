@@ -95,7 +95,7 @@ Public Class OutputTests
                    SetMember(Main, "measureTimer", New Timer())
                    SetMember(Main, "msgTimer", New Timer())
                    SetMember(Main, "flashButtonTimer", New Timers.Timer())
-                   CallMember(Main, "Form1_Closing", Main, New CancelEventArgs())
+                   CallMember(Main, "MainForm_Closing", Main, New CancelEventArgs())
                    For index As Integer = 0 To 2
                        SetMember(Main, timers(index), running(index))
                    Next
