@@ -265,14 +265,12 @@ Public Class Form1
 
     Private Sub loadFile()
         Dim fileDiag As New OpenFileDialog
-        Dim fullPath As String
 
         fileDiag.Title = "Open DALSALIN Technology Instrument Image File"
         fileDiag.Filter = "DALSALIN image files (*.dalsalin)|*.dalsalin|All files (*.*)|*.*"
         If fileDiag.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Try
-                fullPath = fileDiag.FileName
-                pgmFile = New IO.StreamReader(fullPath)
+                pgmFile = New IO.StreamReader(fileDiag.FileName)
             Catch ex As Exception
                 MsgBox("Error Opening Program File" & vbCrLf & ex.Message)
                 resetUI(True)
@@ -329,7 +327,6 @@ Public Class Form1
         Dim calculatedCRC As Byte() = New Byte(1) {}
         Dim pgmCRC As Byte() = New Byte(1) {}
         Dim byteArray As Byte()
-        Dim uniEncoder As System.Text.Encoding = System.Text.Encoding.Unicode
         Dim byteList As String()
         Dim byteRcrd As Integer
 
@@ -349,7 +346,7 @@ Public Class Form1
                 ' (Encoding.Unicode) form of all record text, joined without line breaks, plus the
                 ' closing "q". Any change to encoding, joining or length stops existing image
                 ' files from validating.
-                byteArray = uniEncoder.GetBytes(crcCompare)
+                byteArray = System.Text.Encoding.Unicode.GetBytes(crcCompare)
                 calculatedCRC = calcCRC(byteArray, crcCompare.Length)
                 ' The end record must be exactly 7 characters, with the two checksum bytes as hex
                 ' at positions 2-3 and 5-6. Any other length fails validation.
