@@ -320,7 +320,6 @@ Public Class Form1
     Private Sub loadFile()
 
         Dim fData As OpenFileDialog = New OpenFileDialog()
-        Dim fileName As String
 
         fData.Title = "Open DALSALIN Technology Instrument Image File"
         fData.Filter = "DALSALIN image files (*.txt)|*.txt|All files (*.*)|*.*"
@@ -328,8 +327,7 @@ Public Class Form1
         If fData.ShowDialog() = DialogResult.OK Then
 
             Try
-                fileName = fData.FileName
-                pgmFile = New StreamReader(fileName)
+                pgmFile = New StreamReader(fData.FileName)
             Catch ex As Exception
                 MsgBox("Error Opening Program File" + vbCrLf + ex.Message)
                 resetUI(True)
@@ -392,8 +390,6 @@ Public Class Form1
         Dim rawData() As String
         Dim fileChkSum(1) As Byte
         Dim fileTerminator As Boolean = False
-        Dim uniEncoder As System.Text.Encoding
-        uniEncoder = System.Text.Encoding.Unicode
 
 
         checkSum = ""
@@ -418,7 +414,7 @@ Public Class Form1
                 ' The terminator CRC covers every preceding line concatenated with no separators,
                 ' plus "q", but not the terminator's own hex digits.
                 checkSum = checkSum + "q"
-                Dim checkSumBytes() As Byte = uniEncoder.GetBytes(checkSum)
+                Dim checkSumBytes() As Byte = Encoding.Unicode.GetBytes(checkSum)
                 ' Only the first checkSum.Length bytes of the UTF-16 encoding, half of its bytes,
                 ' go into the CRC. Image files carry checksums computed this way, so changing the
                 ' encoding or the length changes what every file must contain.
