@@ -792,7 +792,7 @@ Partial Public Class MainForm
         Dim numberActiveFlags As Integer
         Dim receivedBuffer() As Byte
         ' The query is command 19 in a four-byte message whose first byte is 4.
-        Dim sentBuffer() As Byte = {4, 19, 0, 0}
+        Dim sentBuffer() As Byte = {4, QUERY_ERRORS, 0, 0}
 
         ' ReDim (14) gives 15 bytes, indices 0 to 14.
         ReDim receivedBuffer(14) ' initialize to maximum of 15 byte instrument response
